@@ -404,4 +404,82 @@ namespace MMI32Lib
         [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void ScreenMessage(int nMsgKey, int nParam1, int nParam2, double dParam1, [MarshalAs(UnmanagedType.BStr)] string szParam1, [MarshalAs(UnmanagedType.BStr)] string szParam2, int nDDN, int nScreenType, int nPersonality, int nVertID);
     }
+
+    /// <summary>
+    /// The control's coclass interface: its methods and its events in one type, so "new MMI32()"
+    /// creates an MMI32Class.
+    /// </summary>
+    [ComImportAttribute()]
+    [GuidAttribute("3545EAE6-AEB4-11D1-8826-0020AF715404")]
+    [CoClassAttribute(typeof(MMI32Class))]
+    public interface MMI32 : _DMMI32, _DMMI32Events_Event
+    {
+    }
+
+    /// <summary>
+    /// The managed events of _DMMI32Events; _DMMI32Events_EventProvider advises a sink for each handler.
+    /// </summary>
+    [ComEventInterfaceAttribute(typeof(_DMMI32Events), typeof(_DMMI32Events_EventProvider))]
+    [ComVisible(false)]
+    public interface _DMMI32Events_Event
+    {
+        event _DMMI32Events_NewListDataEventHandler NewListData;
+        event _DMMI32Events_KeyboardKeyPressEventHandler KeyboardKeyPress;
+        event _DMMI32Events_TerminateEventHandler Terminate;
+        event _DMMI32Events_SMasterConnectEventHandler SMasterConnect;
+        event _DMMI32Events_SMasterDisConnectEventHandler SMasterDisConnect;
+        event _DMMI32Events_TimeChangeEventHandler TimeChange;
+        event _DMMI32Events_SMasterInfoEventHandler SMasterInfo;
+        event _DMMI32Events_NewTrendHistoryEventHandler NewTrendHistory;
+        event _DMMI32Events_NewTrendDataEventHandler NewTrendData;
+        event _DMMI32Events_AddAlarmPointsEventHandler AddAlarmPoints;
+        event _DMMI32Events_AlarmDataEventHandler AlarmData;
+        event _DMMI32Events_DelAlarmPointsEventHandler DelAlarmPoints;
+        event _DMMI32Events_NewAlarmListEventHandler NewAlarmList;
+        event _DMMI32Events_ScreenMessageEventHandler ScreenMessage;
+    }
+
+    internal sealed partial class _DMMI32Events_EventProvider
+    {
+        event _DMMI32Events_NewListDataEventHandler _DMMI32Events_Event.NewListData { add { add_NewListData(value); } remove { remove_NewListData(value); } }
+        event _DMMI32Events_KeyboardKeyPressEventHandler _DMMI32Events_Event.KeyboardKeyPress { add { add_KeyboardKeyPress(value); } remove { remove_KeyboardKeyPress(value); } }
+        event _DMMI32Events_TerminateEventHandler _DMMI32Events_Event.Terminate { add { add_Terminate(value); } remove { remove_Terminate(value); } }
+        event _DMMI32Events_SMasterConnectEventHandler _DMMI32Events_Event.SMasterConnect { add { add_SMasterConnect(value); } remove { remove_SMasterConnect(value); } }
+        event _DMMI32Events_SMasterDisConnectEventHandler _DMMI32Events_Event.SMasterDisConnect { add { add_SMasterDisConnect(value); } remove { remove_SMasterDisConnect(value); } }
+        event _DMMI32Events_TimeChangeEventHandler _DMMI32Events_Event.TimeChange { add { add_TimeChange(value); } remove { remove_TimeChange(value); } }
+        event _DMMI32Events_SMasterInfoEventHandler _DMMI32Events_Event.SMasterInfo { add { add_SMasterInfo(value); } remove { remove_SMasterInfo(value); } }
+        event _DMMI32Events_NewTrendHistoryEventHandler _DMMI32Events_Event.NewTrendHistory { add { add_NewTrendHistory(value); } remove { remove_NewTrendHistory(value); } }
+        event _DMMI32Events_NewTrendDataEventHandler _DMMI32Events_Event.NewTrendData { add { add_NewTrendData(value); } remove { remove_NewTrendData(value); } }
+        event _DMMI32Events_AddAlarmPointsEventHandler _DMMI32Events_Event.AddAlarmPoints { add { add_AddAlarmPoints(value); } remove { remove_AddAlarmPoints(value); } }
+        event _DMMI32Events_AlarmDataEventHandler _DMMI32Events_Event.AlarmData { add { add_AlarmData(value); } remove { remove_AlarmData(value); } }
+        event _DMMI32Events_DelAlarmPointsEventHandler _DMMI32Events_Event.DelAlarmPoints { add { add_DelAlarmPoints(value); } remove { remove_DelAlarmPoints(value); } }
+        event _DMMI32Events_NewAlarmListEventHandler _DMMI32Events_Event.NewAlarmList { add { add_NewAlarmList(value); } remove { remove_NewAlarmList(value); } }
+        event _DMMI32Events_ScreenMessageEventHandler _DMMI32Events_Event.ScreenMessage { add { add_ScreenMessage(value); } remove { remove_ScreenMessage(value); } }
+
+        /// <summary>
+        /// Unadvises every sink and releases the connection point, under the same lock as the
+        /// remove methods; the next add looks the connection point up again.
+        /// </summary>
+        public void Finalize()
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint != null)
+                {
+                    foreach (_DMMI32Events_SinkHelper aSink in this.m_aEventSinkHelpers)
+                    {
+                        this.m_ConnectionPoint.Unadvise(aSink.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
+    }
 }

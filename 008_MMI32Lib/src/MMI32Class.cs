@@ -295,5 +295,21 @@ namespace MMI32Lib {
         [System.Runtime.InteropServices.DispIdAttribute(-552)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void AboutBox();
+   
+
+        public virtual extern event _DMMI32Events_NewListDataEventHandler NewListData;
+        public virtual extern event _DMMI32Events_KeyboardKeyPressEventHandler KeyboardKeyPress;
+        public virtual extern event _DMMI32Events_TerminateEventHandler Terminate;
+        public virtual extern event _DMMI32Events_SMasterConnectEventHandler SMasterConnect;
+        public virtual extern event _DMMI32Events_SMasterDisConnectEventHandler SMasterDisConnect;
+        public virtual extern event _DMMI32Events_TimeChangeEventHandler TimeChange;
+        public virtual extern event _DMMI32Events_SMasterInfoEventHandler SMasterInfo;
+        public virtual extern event _DMMI32Events_NewTrendHistoryEventHandler NewTrendHistory;
+        public virtual extern event _DMMI32Events_NewTrendDataEventHandler NewTrendData;
+        public virtual extern event _DMMI32Events_AddAlarmPointsEventHandler AddAlarmPoints;
+        public virtual extern event _DMMI32Events_AlarmDataEventHandler AlarmData;
+        public virtual extern event _DMMI32Events_DelAlarmPointsEventHandler DelAlarmPoints;
+        public virtual extern event _DMMI32Events_NewAlarmListEventHandler NewAlarmList;
+        public virtual extern event _DMMI32Events_ScreenMessageEventHandler ScreenMessage;
     }
 }

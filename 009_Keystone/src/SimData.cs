@@ -1,4 +1,4 @@
-using KeystoneUtils;
+using static Keystone.KeystoneUtils;
 
 namespace Keystone
 {

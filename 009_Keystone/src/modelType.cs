@@ -1,6 +1,6 @@
 using System.Windows.Forms;
 
-using KeystoneUtils;
+using static Keystone.KeystoneUtils;
 
 namespace Keystone
 {

@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using System.IO;
 using System.Windows.Forms;
 using System.Diagnostics;
-using KeystoneUtils;
+using static Keystone.KeystoneUtils;
 
 namespace Keystone
 {

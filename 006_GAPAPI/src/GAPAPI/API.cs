@@ -34,7 +34,7 @@ namespace GAPAPI {
     /// <summary>
     /// Accepts .GAP4, .GAP3 and either one followed by $, all case-insensitive.
     /// </summary>
-    private static Boolean IsProjectFileName(String fileName) {
+    public static Boolean IsProjectFileName(String fileName) {
       return fileName.EndsWith(PROJECT_DOT_EXTENSION, StringComparison.InvariantCultureIgnoreCase)
         || fileName.EndsWith(PROJECT_DOT_EXTENSION + PROJECT_XMANIFEST, StringComparison.InvariantCultureIgnoreCase)
         || fileName.EndsWith(PROJECT_DOT_EXTENSION_3_0, StringComparison.InvariantCultureIgnoreCase)

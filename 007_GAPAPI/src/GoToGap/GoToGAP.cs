@@ -169,7 +169,7 @@ namespace GoToGap
                 // A fresh client is made before the goto call, and it waits in the retry loop if
                 // the pipe is not ready.
                 _api = CreateApiClient(_uri, 2048L);
-                if (_api.GotoBlock(blockName).ResultCode != ResultCode.Success)
+                if (_api.GotoBlock(blockName).ResultCode != ResultCode.SUCCESS)
                 {
                     MessageBox.Show(String.Format("Could not go to \"{0}\" in {1}", blockName, _gapName));
                     return false;
@@ -181,7 +181,7 @@ namespace GoToGap
                 {
                     return false;
                 }
-                if (_api.GotoBlock(blockName).ResultCode != ResultCode.Success)
+                if (_api.GotoBlock(blockName).ResultCode != ResultCode.SUCCESS)
                 {
                     MessageBox.Show(String.Format("Could not go to \"{0}\" in {1}", blockName, _gapName));
                     return false;
