@@ -1,0 +1,75 @@
+Public Class MMI32AxControlTests
+
+    ' The stand-in raises its events from a WinForms timer: pump messages until done or 5 s pass.
+    Private Shared Function PumpUntil(ByVal done As Func(Of Boolean)) As Boolean
+        Dim deadline As DateTime = Now.AddSeconds(5)
+        Do Until done() OrElse Now > deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return done()
+    End Function
+
+    Private Shared Function ConnectedControl() As MMI32AxControl
+        Dim ctl As New MMI32AxControl With {.AutoCommitList = False, .ScreenTypeCustom = 101}
+        Dim bConnected As Boolean
+        AddHandler ctl.Connected, Sub() bConnected = True
+        ctl.Connect()
+        Assert.True(PumpUntil(Function() bConnected))
+        Return ctl
+    End Function
+
+    <Fact>
+    Public Sub ConnectRaisesConnected()
+        ConnectedControl().UnregisterScreen()
+    End Sub
+
+    <Fact>
+    Public Sub CommittedListGetsNewDataAndTypedValues()
+        Dim ctl As MMI32AxControl = ConnectedControl()
+        Dim dTime As Double = -1
+        AddHandler ctl.NewData, Sub(t) dTime = t
+        ctl.AddVariable("double", mmiVarLookup.mmiType.mmiDouble)
+        ctl.AddVariable("string", mmiVarLookup.mmiType.mmiString)
+        ctl.AddVariable("long", mmiVarLookup.mmiType.mmiLong)
+        Assert.Null(ctl.GetModelVal("double"))
+        ctl.CommitList()
+        Assert.True(PumpUntil(Function() dTime > 0))
+        Assert.Equal(CObj(3.25), ctl.GetModelVal("double"))
+        Assert.Equal(CObj("text"), ctl.GetModelVal("string"))
+        Assert.Equal(CObj(42), ctl.GetModelVal("long"))
+        ctl.UnregisterScreen()
+    End Sub
+
+    <Fact>
+    Public Sub SetModelValShowsInNextGetModelVal()
+        Dim ctl As MMI32AxControl = ConnectedControl()
+        ctl.AddVariable("double", mmiVarLookup.mmiType.mmiDouble)
+        ctl.CommitList()
+        Assert.True(ctl.SetModelVal("double", 7.5))
+        Assert.Equal(CObj(7.5), ctl.GetModelVal("double"))
+        ctl.UnregisterScreen()
+    End Sub
+
+    <Fact>
+    Public Sub UnknownNameGivesMinusOneAndNothing()
+        Dim ctl As MMI32AxControl = ConnectedControl()
+        ctl.AddVariable("double", mmiVarLookup.mmiType.mmiDouble)
+        ctl.AddVariable("NoSuchVar", mmiVarLookup.mmiType.mmiDouble)
+        ctl.CommitList()
+        Assert.Equal(0, ctl.GetModelVarMMI32index("double"))
+        Assert.Equal(-1, ctl.GetModelVarMMI32index("NoSuchVar"))
+        Assert.Null(ctl.GetModelVal("NoSuchVar"))
+        ctl.UnregisterScreen()
+    End Sub
+
+    <Fact>
+    Public Sub UnregisterScreenRaisesDisConnected()
+        Dim ctl As MMI32AxControl = ConnectedControl()
+        Dim bDisConnected As Boolean
+        AddHandler ctl.DisConnected, Sub() bDisConnected = True
+        ctl.UnregisterScreen()
+        Assert.True(PumpUntil(Function() bDisConnected))
+    End Sub
+
+End Class
