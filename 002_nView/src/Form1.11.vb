@@ -12,6 +12,15 @@ Partial Public Class Form1
     ''' The default number format; CheckFormatAuto switches only this format to scientific.
     ''' </summary>
     Private Const szcDefFmt As String = "0.0000"
+    Friend Const nTenTestMax As Integer = 36
+    Friend Const nMaxColumns As Integer = 30
+    Private Const szVarTableName As String = "vTable1"
+    Private Const szcPaused As String = "(Paused)"
+    Private Const szcLoading As String = "Loading..."
+    Private Const szcEmptyVal As String = "(nul)"
+    Private Const szcDefSys As String = "Default"
+    Private Const szcModelSystem As String = "Model"
+    Private Const szcModelControlSys As String = "Model Control"
     '----------------------------
     '	Data components
     '----------------------------
@@ -240,7 +249,7 @@ Partial Public Class Form1
         dt = Now
         ' File number 1 is fixed, and the FileClose calls with no argument close every file opened
         ' with FileOpen.
-        FileOpen(1, szCmdFileName, OpenMode.Output)
+        FileSystem.FileOpen(1, szCmdFileName, OpenMode.Output)
         ' The header date uses the short date format of the current culture.
         PrintLine(1, "!nView Command File Export Created " & dt.ToShortDateString)
         PrintLine(1)

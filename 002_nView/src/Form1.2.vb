@@ -5,6 +5,11 @@ Partial Public Class Form1
     ''' WithEvents lets Handles clauses bind to these fields: assigning another TextBox moves the
     ''' handlers to it, and setting a field to Nothing detaches them.
     ''' </summary>
+    Friend WithEvents n10TestSet13 As System.Windows.Forms.TextBox
+    Friend WithEvents n10TestSet14 As System.Windows.Forms.TextBox
+    Friend WithEvents n10TestSet15 As System.Windows.Forms.TextBox
+    Friend WithEvents n10TestSet16 As System.Windows.Forms.TextBox
+    Friend WithEvents n10TestSet17 As System.Windows.Forms.TextBox
     Friend WithEvents n10TestSet18 As System.Windows.Forms.TextBox
     Friend WithEvents n10TestSet19 As System.Windows.Forms.TextBox
     Friend WithEvents n10TestSet20 As System.Windows.Forms.TextBox

@@ -1,7 +1,7 @@
 Imports System.Xml
 Imports System.IO
 Imports System.ComponentModel
-Imports NView.DataSet1
+Imports NView.nView_xsd
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -326,7 +326,7 @@ Partial Public Class Form1
 
     Private Sub MenuDeleteRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error GoTo ErrExit
-        Dim dr As DataSet1.vTable1Row
+        Dim dr As nView_xsd.vTable1Row
         Dim res As DialogResult
         Dim arg As String
 
@@ -795,9 +795,9 @@ ErrExit:        ' this case indicates of selected line is not valid.
             End If
         End If
 
-        ' The loop variable is typed nViewSet, so every form this one owns must be an nViewSet or
-        ' the loop throws a cast error.
-        For Each wndSet In Me.OwnedForms
+        ' Only the nViewSet windows are updated: other owned forms (Mono keeps a closed message box
+        ' among them) are passed over.
+        For Each wndSet In Me.OwnedForms.OfType(Of nViewSet)()
             wndSet.DoTimeUpdate(dModelTime)
         Next
 

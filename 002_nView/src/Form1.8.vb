@@ -172,10 +172,12 @@ Partial Public Class Form1
             End If
             ' Pads the view with blank rows up to nTenTestMax. Each AddNew fires
             ' DataView1_ListChanged, which stamps System and sets idTenTest to 0 so the new row
-            ' passes the filter.
+            ' passes the filter; EndEdit commits it. A grid may cancel the pending row (Mono's
+            ' does for the first one), so rows are added until the view holds nTenTestMax.
             If (nc <= nTenTestMax) Then
-                For i = 1 To nc
-                    DataView1.AddNew()
+                For i = 1 To 2 * nc
+                    If DataView1.Count >= nTenTestMax Then Exit For
+                    DataView1.AddNew().EndEdit()
                 Next
             End If
 
@@ -693,7 +695,7 @@ Done:
         End If
     End Sub
 
-    Private Sub DataView1_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+    Private Sub DataView1_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles DataView1.ListChanged
         ' used for setting modified flag for changes in the data.
         ' ONLY for changes from the user..NOT FOR initial load...
         If flgLoadingDataGrid Then

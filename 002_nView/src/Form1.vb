@@ -4,6 +4,9 @@ Partial Public Class Form1
 
     Public bDoDrag As Boolean = False
     Public MouseDownX As Integer, MouseDownY As Integer
+    Dim LastX As Integer, LastY As Integer
+    Dim dModelTime As Double
+    Friend nCurrentTheme As nViewTheme = nViewTheme.cDefault
     ''' <summary>
     ''' Starts at -1, below any valid row index.
     ''' </summary>
@@ -19,8 +22,8 @@ Partial Public Class Form1
     ''' </summary>
     Dim flgPauseUpdates As Boolean = True
     Dim bInitComplete As Boolean = False
-    Dim bView10Test As Boolean = False
-    Dim bView10TestDescr As Boolean = False
+    Friend bView10Test As Boolean = False
+    Friend bView10TestDescr As Boolean = False
     Friend bAutoFormat As Boolean = True
     Friend bUpdateInProgress As Boolean = False
     Public szCurSys As String = "Default"
@@ -48,7 +51,7 @@ Partial Public Class Form1
     ''' </summary>
     Dim szSystemsUC(100) As String
     Dim nNumSystems As Integer = 0
-    Dim nDDN As Integer = 1
+    Friend nDDN As Integer = 1
     Dim nType As Integer = 101
 
     Private _captionForeColor As Color = Color.Black
@@ -62,11 +65,11 @@ Partial Public Class Form1
     Public bShowAll As Boolean = False
     Public bShowMin As Boolean = False
     Public bShowCommon As Boolean = True
-    Dim nNumCols As Integer = 0
+    Friend nNumCols As Integer = 0
     ''' <summary>
     ''' 31 entries, indices 0 to 30. nNumCols counts how many are in use.
     ''' </summary>
-    Private aColumns(30) As nvColumns
+    Friend aColumns(30) As nvColumns
 
     ''' <summary>
     ''' A VB array declared with an upper bound of 36 holds 37 elements, indices 0 to 36.
@@ -173,5 +176,59 @@ Partial Public Class Form1
     Friend WithEvents sbpHeartBeat As System.Windows.Forms.StatusBarPanel
     Friend WithEvents MenuEdit As System.Windows.Forms.MenuItem
     Friend WithEvents MenuView As System.Windows.Forms.MenuItem
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents MenuEditFont As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuDefault As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuBlueBlue As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuRed As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuPurple As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuBlueGrey As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuFilter As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuFilterNameLike As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuFilterAdvanced As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem5 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuSmaster As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuReconnect As System.Windows.Forms.MenuItem
+    Friend WithEvents MenusmPause As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuShowAll As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuShowMin As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuShowCommon As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem10 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuViewResetcw As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem9 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuView10Test As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem11 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuAbout As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuShowSet As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem7 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuDeleteRow As System.Windows.Forms.MenuItem
+    Friend WithEvents DataViewMenu As System.Windows.Forms.ContextMenu
+    Friend WithEvents sbpMsg As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents sep1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbPause As System.Windows.Forms.ToolBarButton
+    Friend WithEvents dlgFont As System.Windows.Forms.FontDialog
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents nviewIcons As System.Windows.Forms.ImageList
+    Friend WithEvents nViewData As nView.nView_xsd
+    Friend WithEvents tsDefault As System.Windows.Forms.DataGridTableStyle
+    Friend WithEvents DataGridTextBoxColumn1 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn2 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn3 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn4 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn5 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn6 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn7 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn8 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn9 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn10 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn11 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn12 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn13 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn14 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn15 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridTextBoxColumn17 As System.Windows.Forms.DataGridTextBoxColumn
+    Friend WithEvents DataGridBoolColumn1 As System.Windows.Forms.DataGridBoolColumn
 
 End Class
