@@ -5,7 +5,7 @@ Partial Public Class Form1
 
     '/******************************************************************************
 
-    Private Sub n10TestSetX_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles n10TestSet18.KeyPress, n10TestSet19.KeyPress, n10TestSet20.KeyPress, n10TestSet21.KeyPress, n10TestSet22.KeyPress, n10TestSet23.KeyPress, n10TestSet24.KeyPress, n10TestSet25.KeyPress, n10TestSet26.KeyPress, n10TestSet27.KeyPress, n10TestSet28.KeyPress, n10TestSet29.KeyPress, n10TestSet30.KeyPress, n10TestSet31.KeyPress, n10TestSet32.KeyPress, n10TestSet33.KeyPress, n10TestSet34.KeyPress, n10TestSet35.KeyPress, n10TestSet12.KeyPress
+    Private Sub n10TestSetX_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles n10TestSet13.KeyPress, n10TestSet14.KeyPress, n10TestSet15.KeyPress, n10TestSet16.KeyPress, n10TestSet17.KeyPress, n10TestSet18.KeyPress, n10TestSet19.KeyPress, n10TestSet20.KeyPress, n10TestSet21.KeyPress, n10TestSet22.KeyPress, n10TestSet23.KeyPress, n10TestSet24.KeyPress, n10TestSet25.KeyPress, n10TestSet26.KeyPress, n10TestSet27.KeyPress, n10TestSet28.KeyPress, n10TestSet29.KeyPress, n10TestSet30.KeyPress, n10TestSet31.KeyPress, n10TestSet32.KeyPress, n10TestSet33.KeyPress, n10TestSet34.KeyPress, n10TestSet35.KeyPress, n10TestSet12.KeyPress
         ' Each text box's Tag holds its slot number, and it is paired with the set button of the
         ' same number. A Tag that CInt cannot convert throws, and the Catch reports it instead of
         ' letting the key event fail.
@@ -265,14 +265,14 @@ Err_Handler:
         End If
     End Sub
 
-    Private Sub TenTestTitle_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TenTestTitle_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TenTestTitle.MouseEnter
         ' Pointing at the title clears the slot, so the detail command cannot act on a slot left
         ' earlier.
         Enable10Detail(-1)
     End Sub
 
     '/******************************************************************************
-    Private Sub Panel10Test_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Panel10Test_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel10Test.MouseMove
         ' Moving over empty panel space clears the slot in the same way.
         Enable10Detail(-1)
     End Sub
@@ -558,7 +558,7 @@ Err_Handler:
     Private Sub n10TestSet11_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles n10TestSet11.MouseDown
         n10TestMouseDown(CType(sender, Control))
     End Sub
-    Private Sub n10TestSetX_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles n10TestSet18.MouseDown, n10TestSet19.MouseDown, n10TestSet20.MouseDown, n10TestSet21.MouseDown, n10TestSet22.MouseDown, n10TestSet23.MouseDown, n10TestSet24.MouseDown, n10TestSet25.MouseDown, n10TestSet26.MouseDown, n10TestSet27.MouseDown, n10TestSet28.MouseDown, n10TestSet29.MouseDown, n10TestSet30.MouseDown, n10TestSet31.MouseDown, n10TestSet32.MouseDown, n10TestSet33.MouseDown, n10TestSet34.MouseDown, n10TestSet35.MouseDown, n10TestSet12.MouseDown
+    Private Sub n10TestSetX_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles n10TestSet13.MouseDown, n10TestSet14.MouseDown, n10TestSet15.MouseDown, n10TestSet16.MouseDown, n10TestSet17.MouseDown, n10TestSet18.MouseDown, n10TestSet19.MouseDown, n10TestSet20.MouseDown, n10TestSet21.MouseDown, n10TestSet22.MouseDown, n10TestSet23.MouseDown, n10TestSet24.MouseDown, n10TestSet25.MouseDown, n10TestSet26.MouseDown, n10TestSet27.MouseDown, n10TestSet28.MouseDown, n10TestSet29.MouseDown, n10TestSet30.MouseDown, n10TestSet31.MouseDown, n10TestSet32.MouseDown, n10TestSet33.MouseDown, n10TestSet34.MouseDown, n10TestSet35.MouseDown, n10TestSet12.MouseDown
         n10TestMouseDown(CType(sender, Control))
     End Sub
 

@@ -6,23 +6,23 @@ Imports NView.nView_xsd
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub MenuDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuDefault.Click
         SetColorScheme(nViewTheme.cDefault)
     End Sub
 
-    Private Sub MenuBlueBlue_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuBlueBlue_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuBlueBlue.Click
         SetColorScheme(nViewTheme.cBlueBlue)
     End Sub
 
-    Private Sub MenuRed_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuRed_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuRed.Click
         SetColorScheme(nViewTheme.cRed)
     End Sub
 
-    Private Sub MenuPurple_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuPurple_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuPurple.Click
         SetColorScheme(nViewTheme.cPurple)
     End Sub
 
-    Private Sub MenuBlueGrey_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuBlueGrey_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuBlueGrey.Click
         SetColorScheme(nViewTheme.cBlueGrey)
     End Sub
 
@@ -304,7 +304,7 @@ Partial Public Class Form1
         SetMRUMenuText()
     End Sub
 
-    Private Sub MenuShowSet_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuShowSet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuShowSet.Click
         Dim dr As DataRow
 
         dr = GetHitTestRow()
@@ -317,14 +317,14 @@ Partial Public Class Form1
         ShowSetDlg(dr)
     End Sub                   ' MenuShowSet_Click()
 
-    Private Sub MenuAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuAbout.Click
         Dim dlgAbout As New AboutDlg
 
         dlgAbout.ShowDialog()
     End Sub                   ' MenuAbout_Click()
 
 
-    Private Sub MenuDeleteRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuDeleteRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuDeleteRow.Click
         On Error GoTo ErrExit
         Dim dr As nView_xsd.vTable1Row
         Dim res As DialogResult
@@ -374,11 +374,11 @@ ErrExit:        ' this case indicates of selected line is not valid.
 
     End Sub                   ' MainToolbar_ButtonClick()
 
-    Private Sub MenusmPause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenusmPause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenusmPause.Click
         PauseUpdates(Not flgPauseUpdates)
     End Sub                   ' MenusmPause_Click()
 
-    Private Sub MenuViewResetcw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuViewResetcw_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuViewResetcw.Click
         InitColumns(True)
         ShowHideColumns()
     End Sub                   ' MenuViewResetcw_Click()
@@ -392,7 +392,14 @@ ErrExit:        ' this case indicates of selected line is not valid.
     End Sub
 
     Private Sub MenuClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuClose.Click
-        FileClose()
+        ' Closes the current file: after the save prompt, ClearData returns to an empty, untitled start.
+        If CheckModifiedFlag() = MsgBoxResult.Cancel Then Return
+        ClearData()
+        szFullFileName = ""
+        updateTitle()
+        updateTabNames()
+        If bView10Test Then ShowHide10Test()
+        SetModified(False)
     End Sub
 
     Private Sub MenuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuSave.Click
@@ -409,13 +416,13 @@ ErrExit:        ' this case indicates of selected line is not valid.
         End If
     End Sub
 
-    Private Sub MenuReconnect_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuReconnect_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuReconnect.Click
         ' Unregisters first so the screen is registered only once when it reconnects.
         AxMMI32lib.UnregisterScreen()
         RegisterScreen()
     End Sub
 
-    Private Sub MenuFilterAdvanced_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuFilterAdvanced_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuFilterAdvanced.Click
         Dim szFilter As String, szPrompt As String, szTitle As String
 
         szTitle = "Enter Filter"
@@ -430,11 +437,11 @@ ErrExit:        ' this case indicates of selected line is not valid.
         SetFilter(szCurSys, szFilter)
     End Sub     ' MenuFilterAdvanced_Click()
 
-    Private Sub MenuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         SetFilter(szCurSys, "")
     End Sub     ' MenuItem5_Click()
 
-    Private Sub MenuEditFont_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuEditFont_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuEditFont.Click
         Dim res As MsgBoxResult = dlgFont.ShowDialog
 
         If res <> MsgBoxResult.Ok Then Return
@@ -460,7 +467,7 @@ ErrExit:        ' this case indicates of selected line is not valid.
     End Sub     ' ResetList_Click()
 
 
-    Private Sub MenuFilterNameLike_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuFilterNameLike_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuFilterNameLike.Click
         Dim szFilter As String, szPrompt As String, szTitle As String
 
         szTitle = "Enter Filter"
@@ -479,7 +486,7 @@ ErrExit:        ' this case indicates of selected line is not valid.
     End Sub
 
 
-    Private Sub MenuShowAll_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuShowAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuShowAll.Click
         ' Exactly one of the three column modes is set at a time.
         bShowAll = True
         bShowMin = False
@@ -487,14 +494,14 @@ ErrExit:        ' this case indicates of selected line is not valid.
         ShowHideColumns()
     End Sub
 
-    Private Sub MenuShowMin_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuShowMin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuShowMin.Click
         bShowMin = True
         bShowAll = False
         bShowCommon = False
         ShowHideColumns()
     End Sub
 
-    Private Sub MenuShowCommon_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuShowCommon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuShowCommon.Click
         bShowCommon = True
         bShowAll = False
         bShowMin = False

@@ -211,7 +211,7 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Private Sub MenuView10Test_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuView10Test_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuView10Test.Click
         bView10Test = Not bView10Test
         If bView10Test Then
             ' Int10TestView sets the flag itself before showing the panel.
