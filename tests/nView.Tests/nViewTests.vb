@@ -166,6 +166,7 @@ Public Class nViewTests
                    Assert.Equal(15, f.DataView1.Count)
                    f.MenuRed.PerformClick()
                    Assert.Equal(Color.MistyRose, f.DataGrid1.BackColor)
+                   f.MenuDefault.PerformClick()
                End Sub)
     End Sub
 
