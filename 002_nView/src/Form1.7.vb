@@ -164,17 +164,18 @@ Partial Public Class Form1
                     AddressOf nView_ColumnChanging
 
 
-        'NOTE: Data locking (PauseUpdates); 
-        '       If updates were missed because PauseUpdate was on when new value came in
-        '       fix by doing a refresh.
-        PauseUpdates(False)         ' Resume updates
-
         Set10TestControls()
         If bView10Test Then
             Int10TestView()
         Else
             ShowHide10Test()
         End If
+
+        'NOTE: Data locking (PauseUpdates); 
+        '       If updates were missed because PauseUpdate was on when new value came in
+        '       fix by doing a refresh.
+        ' Resumed after the view is set up: leaving Basic View (ShowHide10Test) pauses.
+        PauseUpdates(False)         ' Resume updates
 
         SetModified(False)          ' Set file status to unmodified
 

@@ -69,8 +69,10 @@ Public Class nViewTests
     <Fact>
     Public Sub StartRegistersForm1AndShowsLiveValues()
         ' NewData (the model time in the status bar) comes only to a screen registered with a list.
+        ' Started in the grid view, which must not stay paused.
+        nView.My.Settings.View10Test = False
         RunApp(Sub(f)
-                   SetView(f, True)
+                   Assert.False(f.MenusmPause.Checked)
                    Assert.Same(f, Application.OpenForms(0))
                    Assert.True(f.AxMMI32lib.GetModelVarMMI32index("t") >= 0)
                    Assert.Equal("Model", f.TabControl1.TabPages(1).Text)
