@@ -295,7 +295,6 @@ namespace MMI32Lib {
         [System.Runtime.InteropServices.DispIdAttribute(-552)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void AboutBox();
-   
 
         public virtual extern event _DMMI32Events_NewListDataEventHandler NewListData;
         public virtual extern event _DMMI32Events_KeyboardKeyPressEventHandler KeyboardKeyPress;

@@ -34,8 +34,7 @@ namespace MMI32StandIn
 		private readonly System.Windows.Forms.Timer timer = new System.Windows.Forms.Timer { Interval = 100 };
 		private readonly Random random = new Random();
 		private bool registered, connectPending, disconnectPending;
-		private short terminateReason = -1;
-		private short ddn, screenType;
+		private short ddn;
 		private double modelTime;
 
 		public MMI32Control()
@@ -45,12 +44,6 @@ namespace MMI32StandIn
 
 		private void OnTick(object sender, EventArgs e)
 		{
-			if (terminateReason >= 0)
-			{
-				short reason = terminateReason;
-				terminateReason = -1;
-				Raise(s => s.Terminate(reason));
-			}
 			if (disconnectPending)
 			{
 				disconnectPending = false;
@@ -87,7 +80,6 @@ namespace MMI32StandIn
 
 		public bool RegisterScreen(short nType, short nPersonality, short nDDN)
 		{
-			screenType = nType;
 			ddn = nDDN;
 			registered = connectPending = true;
 			timer.Start();
@@ -101,15 +93,6 @@ namespace MMI32StandIn
 			registered = connectPending = false;
 			disconnectPending = true;
 			return true;
-		}
-
-		public short TerminateScreen(short nDDN, short nType)
-		{
-			if (!registered || nDDN != ddn || nType != screenType)
-				return 0;
-			registered = false;
-			terminateReason = 8; // TERM_MMI32_UserKill
-			return 1;
 		}
 
 		public short AddListVar(string szVarName)
@@ -134,8 +117,6 @@ namespace MMI32StandIn
 		}
 
 		public object Value(short nIndex) => nIndex >= 0 && nIndex < committed.Length ? model[committed[nIndex]] : null;
-
-		public object GetValue(string szVarName) => model.TryGetValue(szVarName, out object v) ? v : null;
 
 		public bool SetValue(string szVarName, object vVal)
 		{
@@ -175,6 +156,8 @@ namespace MMI32StandIn
 
 		public void EnumConnectionPoints(out IEnumConnectionPoints ppEnum) => throw new NotImplementedException();
 		public void EnumConnections(out IEnumConnections ppEnum) => throw new NotImplementedException();
+		public short TerminateScreen(short nDDN, short nType) => throw new NotImplementedException();
+		public object GetValue(string szVarName) => throw new NotImplementedException();
 		public bool UpdateData() => throw new NotImplementedException();
 		public bool RemoveListVar(short nIndex) => throw new NotImplementedException();
 		public bool ReplaceVar(short nIndex, string szVarName) => throw new NotImplementedException();

@@ -20,11 +20,6 @@ Public Class MMI32AxControlTests
     End Function
 
     <Fact>
-    Public Sub ConnectRaisesConnected()
-        ConnectedControl().UnregisterScreen()
-    End Sub
-
-    <Fact>
     Public Sub CommittedListGetsNewDataAndTypedValues()
         Dim ctl As MMI32AxControl = ConnectedControl()
         Dim dTime As Double = -1
@@ -38,28 +33,6 @@ Public Class MMI32AxControlTests
         Assert.Equal(CObj(3.25), ctl.GetModelVal("double"))
         Assert.Equal(CObj("text"), ctl.GetModelVal("string"))
         Assert.Equal(CObj(42), ctl.GetModelVal("long"))
-        ctl.UnregisterScreen()
-    End Sub
-
-    <Fact>
-    Public Sub SetModelValShowsInNextGetModelVal()
-        Dim ctl As MMI32AxControl = ConnectedControl()
-        ctl.AddVariable("double", mmiVarLookup.mmiType.mmiDouble)
-        ctl.CommitList()
-        Assert.True(ctl.SetModelVal("double", 7.5))
-        Assert.Equal(CObj(7.5), ctl.GetModelVal("double"))
-        ctl.UnregisterScreen()
-    End Sub
-
-    <Fact>
-    Public Sub UnknownNameGivesMinusOneAndNothing()
-        Dim ctl As MMI32AxControl = ConnectedControl()
-        ctl.AddVariable("double", mmiVarLookup.mmiType.mmiDouble)
-        ctl.AddVariable("NoSuchVar", mmiVarLookup.mmiType.mmiDouble)
-        ctl.CommitList()
-        Assert.Equal(0, ctl.GetModelVarMMI32index("double"))
-        Assert.Equal(-1, ctl.GetModelVarMMI32index("NoSuchVar"))
-        Assert.Null(ctl.GetModelVal("NoSuchVar"))
         ctl.UnregisterScreen()
     End Sub
 

@@ -9,7 +9,7 @@ using Xunit;
 
 namespace Suite.Tests
 {
-    public class XlsxReadWriteTests
+    public class XlsxReadWriteTests : IDisposable
     {
         readonly string file = Path.Combine(Path.GetTempPath(), Guid.NewGuid() + ".xlsx");
 
@@ -29,6 +29,8 @@ namespace Suite.Tests
                 pkg.SaveAs(new FileInfo(file));
             }
         }
+
+        public void Dispose() => File.Delete(file);
 
         [Fact]
         public void OneSheetWithHeaderNamesBlankHeaderByColumnNumber()
