@@ -345,6 +345,7 @@ Err_Handler:
 
         For nRow = 1 To nNumSystems
             If szSystemsUC(nRow) = szOldName Then
+                szSystems(nRow) = szNewName
                 szSystemsUC(nRow) = szNewName.ToUpper
                 ' Only the first matching entry is renamed.
                 Exit For

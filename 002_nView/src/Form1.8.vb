@@ -603,7 +603,9 @@ Err_Handler:
 
         ' For example "12 of 15 refreshed", counting only rows whose read came back non-Nothing.
         sbpCount.Text = nVarsCells.ToString & " of " & nTotNumRows.ToString & " refreshed"
-        If bView10Test Then Update10Test()
+        ' Mono's DataGrid repaints a changed row only while it is edited: repaint the grid for the
+        ' new values.
+        If bView10Test Then Update10Test() Else DataGrid1.Invalidate()
         Exit Sub
 BadFormat:
         szFormat = " "

@@ -184,6 +184,13 @@ Public Class nViewTests
                    f.TabControl1.SelectedIndex = 1
                    f.MoveTab2End.PerformClick()
                    Assert.Equal("Model", f.TabControl1.TabPages(3).Text)
+                   ' The move keeps the renamed tab under its new name: Add Tab refuses it.
+                   Dim refusal As Timer = Nothing
+                   Dim input As Timer = Answer(DialogResult.OK, "valves")
+                   AddHandler input.Tick, Sub() If refusal Is Nothing AndAlso Not input.Enabled Then refusal = Answer(DialogResult.OK)
+                   f.MenuAddTab.PerformClick()
+                   Assert.Equal(4, f.TabControl1.TabPages.Count)
+                   Assert.False(refusal.Enabled)
                    f.TabControl1.SelectedIndex = 2
                    Answer(DialogResult.Yes)
                    f.MenuItemDeleteTab.PerformClick()
