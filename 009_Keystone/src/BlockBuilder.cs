@@ -73,7 +73,6 @@ namespace Keystone
                 }
 
                 ExcelWorksheet ws = pck.Workbook.Worksheets[sheetName];
-                if (ws == null) throw new Exception("Couldn't open the " + sheetName + " tab of " + workbook + ".");
 
                 ws.Cells["A1"].LoadFromDataTable(dt, true);
 

@@ -97,7 +97,8 @@ namespace Keystone
             {
                 doesNeedControlNumber = true;
             }
-            GetInterfaceData(XREFLocation, doesNeedControlNumber, ref xrefinVariable, ref xrefoutVariable, ref xrefinDescription, ref xrefoutDescription, ref xrefinControlNumber, ref xrefoutControlNumber);
+            if (GetInterfaceData(XREFLocation, doesNeedControlNumber, ref xrefinVariable, ref xrefoutVariable, ref xrefinDescription, ref xrefoutDescription, ref xrefinControlNumber, ref xrefoutControlNumber) == -1)
+                return;
 
             List<SortedDictionary<string, BlockBuilder.gapBlockDescription>> gapDescriptionDictionaryList = new List<SortedDictionary<string, BlockBuilder.gapBlockDescription>>();
 

@@ -1,9 +1,11 @@
 using System;
 using System.Collections.Generic;
+using System.Data;
 using System.IO;
 using System.Linq;
 using System.Windows.Forms;
 using Keystone;
+using Obtanix.XlsxReadWriteTools;
 using Xunit;
 
 namespace Keystone.Tests
@@ -16,7 +18,7 @@ namespace Keystone.Tests
 
         public FormKeystoneTests() { form.Show(); }
 
-        public void Dispose() { form.Close(); form.Dispose(); }
+        public void Dispose() { form.Close(); form.Dispose(); Directory.Delete(dir, true); }
 
         private string NewFile(string name)
         {
@@ -26,7 +28,7 @@ namespace Keystone.Tests
         }
 
         [Fact]
-        public void BuildBatAndPs1WriteWhatScriptBuilderWritesForTheFormsFields()
+        public void BuildBatAndPs1StartTheNcesAddTheIpRoutesAndStartTheModel()
         {
             form.textBoxScriptLocation.Text = Fixture.Win(dir);
             form.textBoxScriptName.Text = "viaForm";
@@ -43,18 +45,17 @@ namespace Keystone.Tests
             form.buttonBuildBat.PerformClick();
             form.buttonBuildPs1.PerformClick();
 
-            var ces = new List<TextBox> { new TextBox { Text = nce2[0].Text } };
-            var ips = new List<TextBox> { new TextBox { Text = "10.0.0.2" } };
-            var dios = new List<TextBox> { new TextBox { Text = "" } };
-            var none = new List<TextBox>();
-            string loc = form.textBoxScriptLocation.Text, ctl = form.textBoxNce1Control.Text, io = form.textBoxNce1DynamicIo.Text, mdl = form.textBoxModel.Text;
-            Assert.True(ScriptBuilder.CommonScriptWork(loc, "direct", ces, none, io, dios, true, mdl, "", ctl, "10.0.0.1", false));
-            ScriptBuilder.buildBat(loc, "direct", ces, none, none, ips, mdl, "", ctl, "10.0.0.1", false, true, false, false, true, false, true, true, 1, io, dios, true);
-            ScriptBuilder.buildPs1(loc, "direct", ces, none, none, ips, mdl, "", ctl, "10.0.0.1", false, true, false, false, true, false, true, true, 1, io, dios, true);
-
-            foreach (string ext in new[] { ".bat", ".ps1" })
-                Assert.Equal(File.ReadAllText(Path.Combine(dir, "direct" + ext)), File.ReadAllText(Path.Combine(dir, "viaForm" + ext)));
-            Assert.Contains("@set CE_control_num=2", File.ReadAllText(Path.Combine(dir, "viaForm.bat")));
+            string[] bat = File.ReadAllLines(Path.Combine(dir, "viaForm.bat"));
+            Assert.Contains("%ipconfig% add 10.0.0.1 255.255.0.0 add 10.0.0.2 255.255.0.0", bat);
+            Assert.Equal(2, bat.Count(line => line.StartsWith("start %CE_minimize% Programfiles\\bin/NetSimCE.exe ")));
+            Assert.Contains("@set CE_rel_path=c2.ctl", bat);
+            Assert.Contains("@set CE_rel_mdl=plant.exe", bat);
+            Assert.Contains("start \"Model\" /D\"%CE_mdl_path%\" %Models_minimize% \"%CE_model_w_path%\"", bat);
+            string[] ps1 = File.ReadAllLines(Path.Combine(dir, "viaForm.ps1"));
+            Assert.Contains("$Process = Start-Process \"$ipconfig\" -PassThru -ArgumentList \"add 10.0.0.1 255.255.0.0 add 10.0.0.2 255.255.0.0\"", ps1);
+            Assert.Contains("Start-Process $NCE_executable -ArgumentList \"$NCE_demo $NCE_internal $NCE_start_comm $NCE_start_ATcomm $Spec_IP1 $NCE_Spec_DIO 1 $NCE_file_w_path\" -WindowStyle $NCE_minimize", ps1);
+            Assert.Contains("[string]$NCE2_rel_path = \"c2.ctl\"", ps1);
+            Assert.Contains("[string]$NCE1_rel_mdl=\"plant.exe\"", ps1);
         }
 
         [Fact]
@@ -89,6 +90,59 @@ namespace Keystone.Tests
             Assert.Contains("XREFIN usage:\nPIN: 1", log.Replace("\r", ""));
             Assert.Contains("XREFOUT usage:\nPOUT: 1", log.Replace("\r", ""));
             Assert.Single(boxes, b => b.StartsWith("Errors exist!"));
+        }
+
+        [Fact]
+        public void DynamicIoButtonWritesTheNewWorkbookKeepingAnEarlierModelVariable()
+        {
+            string tabs = Fixture.Tabs(Path.Combine(dir, "ctl"));
+            File.WriteAllText(Path.Combine(tabs, "tmp_itab.txt"),
+                "header\nC1,AI_FLP,\"\",1,0,\"CAT.IN1\",A,LINEAR,\"1.CAT.IN1 inlet pressure\",0\n" +
+                "C3,AI_FLP,\"\",3,0,\"CAT.IN2\",A,LINEAR,\"3.CAT.IN2 inlet flow\",0\nEND OF VARIABLES\n");
+            var general = new object[8][];
+            for (int i = 0; i < 8; i++) general[i] = new object[] { "", "", i == 7 ? "iface.txt" : "" };
+            object[] header = { "GAP Block Name", "GAP Block Type", "Model Variable", "Rules", "Description", "Comment", "K0", "K1", "K2", "A4", "A20", "C0", "C1", "C2", "Usage", "Data Type" };
+            Fixture.Workbook(Path.Combine(dir, "earlier.xlsx"), ("General", general),
+                ("Gap Inputs", new[] { header, new object[] { "CAT.IN2", "AI_FLP", "PFLOW", "LINEAR_K", "", "", "2" } }),
+                ("Gap Outputs", new[] { header, new object[] { "CAT.OLD", "AO_FLP", "POLD", "LINEAR" } }));
+            form.textBoxBlockSource.Text = Fixture.Win(Path.Combine(dir, "ctl", "ctl.GAP4"));
+            form.textBoxTabs.Text = Fixture.Win(tabs);
+            form.textBoxEarlierWorkbook.Text = Fixture.Win(Path.Combine(dir, "earlier.xlsx"));
+            form.textBoxNewWorkbook.Text = Fixture.Win(Path.Combine(dir, "new.xlsx"));
+            form.checkBoxMatchBlockName.Checked = true;
+
+            Environment.SetEnvironmentVariable("NetSim", Fixture.NetSim);
+            List<string> boxes;
+            try { boxes = Fixture.ClosingBoxes(() => form.buttonDynamicIo.PerformClick()); }
+            finally { Environment.SetEnvironmentVariable("NetSim", null); }
+
+            Assert.Contains("new.xlsx successfully created!", boxes);
+            var general2 = new DataTable();
+            var inputs = new DataTable();
+            var outputs = new DataTable();
+            XlsxReadWrite.ReadExcel(Path.Combine(dir, "new.xlsx"), new List<string> { "General", "Gap Inputs", "Gap Outputs" },
+                new List<DataTable> { general2, inputs, outputs }, new List<bool> { false, true, true });
+            Assert.Equal("iface.txt", general2.Rows[7][2]);
+            Assert.Equal(new[] { "CAT.IN1", "CAT.IN2" }, inputs.Rows.Cast<DataRow>().Select(r => r["GAP Block Name"]));
+            Assert.Equal(new[] { "", "PFLOW" }, inputs.Rows.Cast<DataRow>().Select(r => r["Model Variable"].ToString()));
+            Assert.Equal(new object[] { "LINEAR", "LINEAR_K" }, inputs.Rows.Cast<DataRow>().Select(r => r["Rules"]));
+            Assert.Equal("2", inputs.Rows[1]["K0"]);
+            Assert.Equal("CAT.OUT1", Assert.Single(outputs.Rows.Cast<DataRow>())["GAP Block Name"]);
+        }
+
+        [Fact]
+        public void TabFilesButtonWritesTheNewTabFilesBesideTheOriginals()
+        {
+            string tabs = Fixture.Tabs(Path.Combine(dir, "ctl"));
+            form.textBoxBlockSource.Text = Fixture.Win(Path.Combine(dir, "ctl", "ctl.GAP4"));
+            form.textBoxTabs.Text = Fixture.Win(tabs);
+
+            List<string> boxes = Fixture.ClosingBoxes(() => form.buttonTabFiles.PerformClick());
+
+            Assert.Contains("tmp_tab_new.txt and tmp_otab_new.txt successfully created!", boxes);
+            // With no block table (no GAP here) each channel line is copied as it is.
+            Assert.Equal(File.ReadAllLines(Path.Combine(tabs, "tmp_itab.txt")), File.ReadAllLines(Path.Combine(tabs, "tmp_itab_new.txt")));
+            Assert.Equal(File.ReadAllLines(Path.Combine(tabs, "tmp_otab.txt")), File.ReadAllLines(Path.Combine(tabs, "tmp_otab_new.txt")));
         }
 
         [Fact]

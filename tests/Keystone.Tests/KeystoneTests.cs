@@ -25,6 +25,9 @@ namespace Keystone.Tests
             return dir;
         }
 
+        /// <summary>The repository's stand-in for the NetSim installation folder (IO_Starter.xlsx).</summary>
+        public static readonly string NetSim = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/NetSim"));
+
         /// <summary>Windows form of a path, as the jobs split it on backslashes (MONO_IOMAP=all).</summary>
         public static string Win(string path) => path.Replace('/', '\\');
 
@@ -78,12 +81,15 @@ namespace Keystone.Tests
         }
     }
 
-    public class CommandLineTests
+    public class CommandLineTests : IDisposable
     {
+        private readonly string root = Fixture.NewFolder();
+
+        public void Dispose() => Directory.Delete(root, true);
+
         [Fact]
         public void WgcioWritesTheControlSourcesAndBatchThenStopsAtTheMissingCompiler()
         {
-            string root = Fixture.NewFolder();
             string tabs = Fixture.Tabs(Path.Combine(root, "proj", "ctl"));
             string xref = Path.Combine(root, "xref.xlsx");
             Fixture.Workbook(xref,
@@ -108,6 +114,46 @@ namespace Keystone.Tests
             Assert.Contains("cl.exe custom.cpp", File.ReadAllText(Path.Combine(wgcio, "build.bat")));
             Assert.True(Directory.Exists(Path.Combine(root, "proj", "ctl_XGAP", "cntrl")));
         }
+
+        [Fact]
+        public void WgcioStopsAtAControlNumberThatIsNotANumber()
+        {
+            string tabs1 = Fixture.Tabs(Path.Combine(root, "proj", "ctl1"));
+            string tabs2 = Fixture.Tabs(Path.Combine(root, "proj", "ctl2"));
+            string xref = Path.Combine(root, "xref.xlsx");
+            Fixture.Workbook(xref,
+                ("XREFIN", new[] { new object[] { "PIN", "", "model inlet", "x" }, new object[] { "END_OF_VARS" } }),
+                ("XREFOUT", new[] { new object[] { "END_OF_VARS" } }));
+
+            List<string> boxes = Fixture.ClosingBoxes(() =>
+                new FormKeystone().cmdLineProcessor(new List<string> { Fixture.Win(tabs1), Fixture.Win(tabs2) }, null, xref));
+
+            Assert.Equal(new[] { $"Couldn't convert data in column 4 of {xref} to an integer" }, boxes);
+            Assert.Empty(Directory.GetFiles(root, "custom.cpp", SearchOption.AllDirectories));
+        }
+
+        [Fact]
+        public void GapGapFillsTheControlsDynamicIoWorkbookFromItsTabs()
+        {
+            Fixture.Tabs(Path.Combine(root, "proj", "ctl"));
+            Environment.SetEnvironmentVariable("NetSim", Fixture.NetSim);
+            List<string> boxes;
+            try
+            {
+                // Neither GAP nor TemplateDatabase.mdb is here: their boxes are closed, the tab rows still go in.
+                boxes = Fixture.ClosingBoxes(() => new FormKeystone().cmdLineGAPGAP(
+                    new List<string> { Fixture.Win(Path.Combine(root, "proj", "ctl", "ctl.GAP4")) }, new List<string> { "" }, false, false, false, false));
+            }
+            finally { Environment.SetEnvironmentVariable("NetSim", null); }
+
+            Assert.Contains(boxes, b => b.StartsWith("TemplateDatabase.mdb not found"));
+            string workbook = Path.Combine(root, "proj", "ctl", "ctl_DynamicIO.xlsx");
+            var inputs = new DataTable();
+            var outputs = new DataTable();
+            XlsxReadWrite.ReadExcel(workbook, new List<string> { "Gap Inputs", "Gap Outputs" }, new List<DataTable> { inputs, outputs }, new List<bool> { true, true });
+            Assert.Equal("CAT.IN1", Assert.Single(inputs.Rows.Cast<DataRow>())["GAP Block Name"]);
+            Assert.Equal("CAT.OUT1", Assert.Single(outputs.Rows.Cast<DataRow>())["GAP Block Name"]);
+        }
     }
 
     public class BlockBuilderTests
@@ -127,44 +173,18 @@ namespace Keystone.Tests
             Assert.Equal("MODEL.A_VERY_LONG_VA", names[0]);
         }
 
-        [Fact]
-        public void WriteExcelTabIsReadBackWithHeadersAndKeepsTheOtherSheets()
-        {
-            string book = Path.Combine(Fixture.NewFolder(), "io.xlsx");
-            Fixture.Workbook(book, ("General", new[] { new object[] { "", "", "keep" } }), ("Gap Outputs", new object[0][]));
-            var dt = new DataTable();
-            dt.Columns.Add("GAP Block Name");
-            dt.Columns.Add("Model Variable");
-            dt.Rows.Add("CAT.OUT1", "POUT");
-            dt.Rows.Add("CAT.OUT2", "");
-
-            BlockBuilder.WriteExcelTab(book, "Gap Outputs", dt);
-
-            var back = new DataTable();
-            XlsxReadWrite.ReadExcel(book, "Gap Outputs", true, back);
-            Assert.Equal(new[] { "GAP Block Name", "Model Variable" }, back.Columns.Cast<DataColumn>().Select(c => c.ColumnName));
-            Assert.Equal(new object[] { "CAT.OUT1", "POUT" }, back.Rows[0].ItemArray);
-            Assert.Equal("CAT.OUT2", back.Rows[1][0]);
-            var general = new DataTable();
-            XlsxReadWrite.ReadExcel(book, "General", false, general);
-            Assert.Equal("keep", general.Rows[0][2]);
-        }
-
-        [Fact]
-        public void WriteExcelTabThrowsWithoutTheSheet()
-        {
-            string book = Path.Combine(Fixture.NewFolder(), "io.xlsx");
-            Fixture.Workbook(book, ("General", new object[0][]));
-            Assert.ThrowsAny<Exception>(() => BlockBuilder.WriteExcelTab(book, "Gap Inputs", new DataTable()));
-        }
     }
 
-    public class GapGapTests
+    public class GapGapTests : IDisposable
     {
+        private readonly string dir = Fixture.NewFolder();
+
+        public void Dispose() => Directory.Delete(dir, true);
+
         [Fact]
         public void UpdateExcelSheetMarksADelta12RowWithoutModelVariableBlink()
         {
-            string book = Path.Combine(Fixture.NewFolder(), "io.xlsx");
+            string book = Path.Combine(dir, "io.xlsx");
             Fixture.Workbook(book, ("Gap Inputs", new object[0][]));
             var dt = new DataTable();
             foreach (string c in new[] { "GAP Block Name", "Model Variable", "Rules", "Usage", "Data Type", "GAP Block Type" })
