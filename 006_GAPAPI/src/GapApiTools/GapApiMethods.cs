@@ -193,15 +193,15 @@ namespace GapApiTools {
 
       foreach (Process p in gapProcesses) {
         IAPI gapApi = CreateApiClient(GAPAPI.API.Uri(p.Id));
-        // A null client from CreateApiClient throws here and is not caught in this method.
-        if (gapApi.GetProjectFileName().Value == gapName) {
+        // A null client from CreateApiClient (a process that never answers) is passed over.
+        if (gapApi != null && gapApi.GetProjectFileName().Value == gapName) {
           return true;
         }
       }
 
       foreach (Process p in gap4Processes) {
         IAPI gapApi = CreateApiClient(GAPAPI.API.Uri(p.Id));
-        if (gapApi.GetProjectFileName().Value == gapName) {
+        if (gapApi != null && gapApi.GetProjectFileName().Value == gapName) {
           return true;
         }
       }
@@ -249,7 +249,7 @@ namespace GapApiTools {
         // process tried until OpenGap replaces it.
         _uri = GAPAPI.API.Uri(p.Id);
         _api = CreateApiClient(_uri);
-        if (_api.GetProjectFileName().Value == gapName) {
+        if (_api != null && _api.GetProjectFileName().Value == gapName) {
           return true;
         }
       }

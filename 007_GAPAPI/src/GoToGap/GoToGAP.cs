@@ -122,12 +122,13 @@ namespace GoToGap
             else
             {
                 // Each probe creates a client and may wait in CreateApiClient's retry loop when an
-                // instance is not answering.
+                // instance is not answering; an instance that never answers gives a null client and
+                // is passed over.
                 foreach (var process in gapProcesses)
                 {
                     _uri = API.Uri(process.Id);
                     _api = CreateApiClient(_uri, 2048L);
-                    if (_api.GetProjectFileName().Value == gapName)
+                    if (_api != null && _api.GetProjectFileName().Value == gapName)
                     {
                         return true;
                     }
@@ -136,7 +137,7 @@ namespace GoToGap
                 {
                     _uri = API.Uri(process.Id);
                     _api = CreateApiClient(_uri, 2048L);
-                    if (_api.GetProjectFileName().Value == gapName)
+                    if (_api != null && _api.GetProjectFileName().Value == gapName)
                     {
                         return true;
                     }
