@@ -36,6 +36,8 @@ namespace Obtanix.XlsxReadWriteTools {
                         dts[z].Clear();
                         //Did we open the sheet?
                         if (sht == null) throw new Exception("Couldn't open the " + sheetNames[z] + " tab of " + fileName + ".");
+                        // A sheet with no cells has no dimension: its table stays empty.
+                        if (sht.Dimension == null) continue;
 
                         //Build the DataTable column headers regardless
                         if (hasHeader[z])
@@ -98,7 +100,7 @@ namespace Obtanix.XlsxReadWriteTools {
                 catch (Exception exc) {
                     {
                         Debug.WriteLine("Couldn't open the " + fileName + ".");
-                        Debug.WriteLine("  Stack dump {0}.", exc.StackTrace);
+                        Debug.WriteLine(string.Format("  Stack dump {0}.", exc.StackTrace));
                         // A bare throw rethrows the exception with its original stack trace
                         // intact.
                         throw;

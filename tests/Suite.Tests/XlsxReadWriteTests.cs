@@ -26,6 +26,7 @@ namespace Suite.Tests
                 var tabs = pkg.Workbook.Worksheets.Add("Tabs");
                 tabs.Cells["A1"].Value = "MAIN";
                 tabs.Cells["B1"].Value = "SYS";
+                pkg.Workbook.Worksheets.Add("Empty");
                 pkg.SaveAs(new FileInfo(file));
             }
         }
@@ -43,13 +44,14 @@ namespace Suite.Tests
         }
 
         [Fact]
-        public void SeveralSheetsWithoutHeaderNumberColumnsFromZero()
+        public void SeveralSheetsWithoutHeaderNumberColumnsFromZeroAndAnEmptySheetGivesAnEmptyTable()
         {
-            var dts = new List<DataTable> { new DataTable(), new DataTable() };
-            XlsxReadWrite.ReadExcel(file, new List<string> { "IO", "Tabs" }, dts, new List<bool> { true, false });
+            var dts = new List<DataTable> { new DataTable(), new DataTable(), new DataTable() };
+            XlsxReadWrite.ReadExcel(file, new List<string> { "IO", "Tabs", "Empty" }, dts, new List<bool> { true, false, true });
             Assert.Equal("rpm", dts[0].Rows[0]["Units"]);
             Assert.Equal("SYS", dts[1].Rows[0]["1"]);
             Assert.Single(dts[1].Rows);
+            Assert.Empty(dts[2].Rows);
         }
 
         [Fact]
