@@ -45,6 +45,8 @@ namespace ATXmlReader
                 {
                     foreach (XmlNode node in root)
                     {
+                        // Only elements are commands; a comment among them has no attributes.
+                        if (node.NodeType != XmlNodeType.Element) continue;
                         // FormatVersion is read where it appears among the commands, so only
                         // commands after it are covered by the version check.
                         if (node.Name == "FormatVersion")
