@@ -197,7 +197,7 @@ namespace GAPAPI
         /// <returns>string of the result</returns>
         public override string ToString()
         {
-            return Value.ToString();
+            return string.Join(",", Value);
         }
     }
 
@@ -518,7 +518,7 @@ namespace GAPAPI
         /// <returns>string containing the database import details</returns>
         public override string ToString()
         {
-            return Details.ToString();
+            return string.Join(",", Details);
         }
     }
 
@@ -563,7 +563,7 @@ namespace GAPAPI
 
         public override string ToString()
         {
-            return Details.ToString();
+            return string.Join(",", Details);
         }
     }
 
@@ -898,7 +898,7 @@ namespace GAPAPI
         /// <returns>string of the error details</returns>
         public override string ToString()
         {
-            return Value.ToString();
+            return string.Join(",", Value);
         }
     }
 }

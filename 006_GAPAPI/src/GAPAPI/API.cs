@@ -96,9 +96,7 @@ namespace GAPAPI {
     public Result Result;
     public PublicationDetail[] Value;
     public override string ToString() {
-      // Formats the array object itself, so this prints the array's type name rather than its
-      // entries.
-      return String.Format("{0}", this.Value);
+      return this.Value == null ? "" : String.Join(",", this.Value);
     }
   }
   public struct TemplatePropertiesResult {
@@ -172,9 +170,7 @@ namespace GAPAPI {
     public Result Result;
     public DatabaseImportDetail[] Details;
     public override string ToString() {
-      // Formats the array object itself, which gives the array's type name rather than its
-      // entries.
-      return String.Format("{0}", this.Details);
+      return this.Details == null ? "" : String.Join(",", this.Details);
     }
   }
   public struct ImportTunableDetail {
@@ -197,7 +193,7 @@ namespace GAPAPI {
     public Result Result;
     public ImportTunableDetail[] Details;
     public override string ToString() {
-      return String.Format("{0}", this.Details);
+      return this.Details == null ? "" : String.Join(",", this.Details);
     }
   }
   /// <summary>
@@ -405,7 +401,7 @@ namespace GAPAPI {
     public Result Result;
     public ErrorDetail[] Value;
     public override string ToString() {
-      return String.Format("{0}", this.Value);
+      return this.Value == null ? "" : String.Join(",", this.Value);
     }
   }
 }

@@ -132,9 +132,7 @@ namespace GAPAPI
         public PublicationDetail[] Value;
         public override string ToString()
         {
-            // Value is an array here, so this gives the array's type name rather than its
-            // contents.
-            return Value.ToString();
+            return string.Join(",", Value);
         }
     }
 
@@ -260,8 +258,7 @@ namespace GAPAPI
         public DatabaseImportDetail[] Details;
         public override string ToString()
         {
-            // Details is an array, so this gives the type name, not the contents.
-            return Details.ToString();
+            return string.Join(",", Details);
         }
     }
 
@@ -291,8 +288,7 @@ namespace GAPAPI
         public ImportTunableDetail[] Details;
         public override string ToString()
         {
-            // Same as DatabaseImportResult: this gives the array's type name.
-            return Details.ToString();
+            return string.Join(",", Details);
         }
     }
 
@@ -526,8 +522,7 @@ namespace GAPAPI
         public ErrorDetail[] Value;
         public override string ToString()
         {
-            // Value is an array, so this gives the type name, not the errors.
-            return Value.ToString();
+            return string.Join(",", Value);
         }
     }
 }
