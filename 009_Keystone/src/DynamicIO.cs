@@ -26,18 +26,20 @@ namespace Keystone
 
         /// <summary>
         /// Splits str on delim into list. A delimiter inside double quotes does not end a field,
-        /// and the quotes stay in the field text. For example, a,"b,c",d gives a, "b,c" and d. The
-        /// list is then padded with empty strings up to minimumSize. With 0, as in GetTabData, it
-        /// is never padded.
+        /// and the quotes stay in the field text. For example, a,"b,c",d gives a, "b,c" and d, and
+        /// a trailing delimiter ends with an empty field. The list is then padded with empty
+        /// strings up to minimumSize. With 0, as in GetTabData, it is never padded.
         /// </summary>
         static void Find_Fields(string str, char delim, List<String> list, int minimumSize)
         {
             IEnumerator<char> en = str.GetEnumerator();
             StringBuilder sb = new StringBuilder();
+            bool endedAtDelim = false;
 
             while (en.MoveNext())
             {
                 sb.Length = 0;
+                endedAtDelim = false;
                 if (en.Current.Equals(delim))
                 {
                     //Found adjacent commas
@@ -53,15 +55,21 @@ namespace Keystone
                 //Get rest of field
                 while (en.MoveNext())
                 {
-                    // A quote opens a quoted run and the next quote closes it. Doubled quotes are
-                    // simply an open and a close.
+                    // A quote that starts a field opens a quoted run and the next quote closes it.
+                    // Doubled quotes are simply an open and a close.
                     if (quoted)
                     {
                         quoted = !en.Current.Equals('"');
                     }
                     else if (en.Current.Equals(delim))
                     {
+                        endedAtDelim = true;
                         break;
+                    }
+                    else if (sb.Length == 0)
+                    {
+                        // The field after an empty one starts here, not at the delimiter.
+                        quoted = en.Current.Equals('"');
                     }
 
                     sb.Append(en.Current);
@@ -69,6 +77,11 @@ namespace Keystone
 
                 //Add field to the list.
                 list.Add(sb.ToString());
+            }
+
+            if (endedAtDelim)
+            {
+                list.Add("");
             }
 
             int extra = minimumSize - list.Count;
@@ -87,7 +100,8 @@ namespace Keystone
         /// tmp_otab.txt, carrying rules, model variables and K/A/C constants over from an earlier
         /// workbook where keys match. Both earlier tabs are read, and the BLINK and A_BLINK flags
         /// set, before any row is written, so the flags seen by the inputs pass also reflect the
-        /// earlier outputs tab.
+        /// earlier outputs tab. Each block read from the tab files goes into gapNameDictionary,
+        /// keyed "Submodel.Block", with its description, units, group and usage.
         /// </summary>
         public static void GoSpreadsheet(string DbName, string DbLocation, string existingSpreadsheet, string newSpreadsheetFileWithPath, bool useDesc, bool useUnits,
                                bool useGroup, bool useUsage, bool successDialogDisplayed,
@@ -96,6 +110,8 @@ namespace Keystone
         {
             string missingDataFile;
             StreamWriter missingDataFileSW = null;
+            StreamReader itab_sr = null;
+            StreamReader otab_sr = null;
 
             bool hasBlink = false;
             bool hasA_Blink = false;
@@ -107,8 +123,8 @@ namespace Keystone
 
             try
             {
-                StreamReader itab_sr = new StreamReader(DbLocation + @"\tmp_itab.txt");
-                StreamReader otab_sr = new StreamReader(DbLocation + @"\tmp_otab.txt");
+                itab_sr = new StreamReader(DbLocation + @"\tmp_itab.txt");
+                otab_sr = new StreamReader(DbLocation + @"\tmp_otab.txt");
                 string source_dir = Environment.GetEnvironmentVariable("NetSim") + @"\Programfiles\bin";
 
                 FileInfo newFile = new FileInfo(newSpreadsheetFileWithPath);
@@ -186,7 +202,7 @@ namespace Keystone
                 }
 
                 //Get Input Tab data...
-                int nLinesAdded = GetTabData(itab_sr, dbInfoTable, useDesc, useUnits, useGroup, useUsage, isGap3, ref dtTemp);
+                int nLinesAdded = GetTabData(itab_sr, dbInfoTable, useDesc, useUnits, useGroup, useUsage, isGap3, ref dtTemp, gapNameDictionary);
                 itab_sr.Close();
                 if( nLinesAdded == -1 )
                 {
@@ -206,7 +222,7 @@ namespace Keystone
                 dtTemp.Clear();
 
                 //Get Ouput Tab data...
-                int nLinesAdded2 = GetTabData(otab_sr, dbInfoTable, useDesc, useUnits, useGroup, useUsage, isGap3, ref dtTemp);
+                int nLinesAdded2 = GetTabData(otab_sr, dbInfoTable, useDesc, useUnits, useGroup, useUsage, isGap3, ref dtTemp, gapNameDictionary);
                 otab_sr.Close();
                 if( nLinesAdded2 == -1 )
                 {
@@ -236,7 +252,9 @@ namespace Keystone
             finally
             {
                 // This closes the report on every path, including early returns and exceptions, so
-                // its buffered lines are written out.
+                // its buffered lines are written out, and releases both tab files.
+                itab_sr?.Close();
+                otab_sr?.Close();
                 if (missingDataFileSW != null)
                 {
                     missingDataFileSW.Flush();
@@ -248,10 +266,12 @@ namespace Keystone
         /// <summary>
         /// Appends one row per accepted line of sr to dtTabData. It returns -1 after showing an
         /// error and 0 otherwise, so the caller can only tell failure from success, not how many
-        /// lines were added.
+        /// lines were added. When gapNameDictionary is given, each block's description is added
+        /// to it under "Submodel.Block"; the first one seen for a block is kept.
         /// </summary>
         public static int GetTabData(StreamReader sr, DataTable dtDataBaseInfo,
-                                     bool checkBoxDesc, bool checkBoxUnits, bool checkBoxGroup, bool checkBoxUsage, bool isGap3, ref DataTable dtTabData)
+                                     bool checkBoxDesc, bool checkBoxUnits, bool checkBoxGroup, bool checkBoxUsage, bool isGap3, ref DataTable dtTabData,
+                                     SortedDictionary<string, BlockBuilder.gapBlockDescription> gapNameDictionary = null)
         {
             try
             {
@@ -271,7 +291,7 @@ namespace Keystone
                     if (fieldsList.Count >= 10)
                     {
                         i++;
-                        string model_var = string.Format(fieldsList[2]);
+                        string model_var = string.Format("{0}", fieldsList[2]);
 
                         // Field 5 is expected to be a quoted "Submodel.Block". For "\"S1.B2\"",
                         // dotPos is 3 and len is 7, so the submodel is Substring(1,2) = "S1" and
@@ -281,15 +301,15 @@ namespace Keystone
                         int len = fieldsList[5].Length;
 
                         //Remove quotes from Submodel and Block.
-                        string submodel = string.Format(fieldsList[5].Substring(1, dotPos - 1));
-                        string block = string.Format(fieldsList[5].Substring(dotPos + 1, len - (dotPos + 2)));
+                        string submodel = string.Format("{0}", fieldsList[5].Substring(1, dotPos - 1));
+                        string block = string.Format("{0}", fieldsList[5].Substring(dotPos + 1, len - (dotPos + 2)));
 
                         string baseBlockName = string.Format("{0}.{1}", submodel, block);
 
                         // The comment is whatever follows "Submodel.Block" inside field 8, without
                         // field 8's last character, which is its closing quote.
                         int p = fieldsList[8].IndexOf(baseBlockName) + baseBlockName.Length;
-                        string comment = string.Format(fieldsList[8].Substring(p, fieldsList[8].Length - p - 1));
+                        string comment = string.Format("{0}", fieldsList[8].Substring(p, fieldsList[8].Length - p - 1));
 
                         //  5"Submodel.Block_name" -7lower or upper rule -8block type -6data type -2Input Variable Name -everything else are can be comments -9always (*annotated) or (*annotated) if there is any text added.   -10 should be blank  
                         //        5.Name                                 7 _u                    8.All possible block types...     
@@ -320,7 +340,7 @@ namespace Keystone
                                 // Substring(1, o) ends on the space that follows the word, so that
                                 // space is kept too.
                                 int o = fieldsList[8].IndexOf(" ");
-                                string var = string.Format(fieldsList[8].Substring(1, o));
+                                string var = string.Format("{0}", fieldsList[8].Substring(1, o));
                                 descriptionUnits.AppendFormat("{0} ", var);
 
                                 if ((checkBoxDesc) && (notesDesc.Length > 0))
@@ -391,6 +411,11 @@ namespace Keystone
                         dataTableNewRow["WX"] = removeDoubleQuotes(fieldsList[3]);
 
                         dtTabData.Rows.Add(dataTableNewRow);
+
+                        if (gapNameDictionary != null && !gapNameDictionary.ContainsKey(baseBlockName))
+                        {
+                            gapNameDictionary.Add(baseBlockName, thisDescriptionLine);
+                        }
 
                     }
                 }

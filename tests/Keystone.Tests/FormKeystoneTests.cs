@@ -146,6 +146,28 @@ namespace Keystone.Tests
         }
 
         [Fact]
+        public void DynamicIoKeepsAQuotedFieldAfterAnEmptyOneAndFillsTheBlockMap()
+        {
+            string tabs = Fixture.Tabs(Path.Combine(dir, "ctl"));
+            File.WriteAllText(Path.Combine(tabs, "tmp_itab.txt"),
+                "header\nC1,AI_FLP,\"\",1,0,\"CAT.IN1\",A,,\"1.CAT.IN1 inlet pressure, upstream\",0\nEND OF VARIABLES\n");
+            var map = new SortedDictionary<string, BlockBuilder.gapBlockDescription>();
+
+            Environment.SetEnvironmentVariable("NetSim", Fixture.NetSim);
+            try
+            {
+                Fixture.ClosingBoxes(() => DynamicIo.GoSpreadsheet(Fixture.Win(Path.Combine(dir, "ctl", "ctl.GAP4")), Fixture.Win(tabs), "",
+                    Fixture.Win(Path.Combine(dir, "new.xlsx")), true, false, false, false, false, false, false, false, ref map));
+            }
+            finally { Environment.SetEnvironmentVariable("NetSim", null); }
+
+            Assert.Equal(new[] { "CAT.IN1", "CAT.OUT1" }, map.Keys);
+            var inputs = new DataTable();
+            XlsxReadWrite.ReadExcel(Path.Combine(dir, "new.xlsx"), "Gap Inputs", true, inputs);
+            Assert.Equal("1.CAT.IN1 inlet pressure, upstream", inputs.Rows[0]["Description"]);
+        }
+
+        [Fact]
         public void XgapButtonWritesTheControlsCustomCppAndStopsWithoutVisualCpp()
         {
             string tabs = Fixture.Tabs(Path.Combine(dir, "proj", "ctl"));
