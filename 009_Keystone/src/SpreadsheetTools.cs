@@ -82,13 +82,15 @@ namespace Keystone
             GetDataTable(DbName, dtDataBaseInfo, out IsGap3);
 
             
+            StreamReader sr1 = null, sr2 = null;
+            StreamWriter sw1 = null, sw2 = null;
             try //lets all errors be caught and shows a message with error information.
             {
-                StreamReader sr1 = new StreamReader(String.Format("{0}\\{1}", DbLocation, "tmp_itab.txt"));
-                StreamReader sr2 = new StreamReader(String.Format("{0}\\{1}", DbLocation, "tmp_otab.txt"));
+                sr1 = new StreamReader(String.Format("{0}\\{1}", DbLocation, "tmp_itab.txt"));
+                sr2 = new StreamReader(String.Format("{0}\\{1}", DbLocation, "tmp_otab.txt"));
 
-                StreamWriter sw1 = new StreamWriter(String.Format("{0}\\{1}", DbLocation, "tmp_itab_new.txt"));//spreadsheet with WGC_IO Info
-                StreamWriter sw2 = new StreamWriter(String.Format("{0}\\{1}", DbLocation, "tmp_otab_new.txt"));//spreadsheet with WGC_IO Info
+                sw1 = new StreamWriter(String.Format("{0}\\{1}", DbLocation, "tmp_itab_new.txt"));//spreadsheet with WGC_IO Info
+                sw2 = new StreamWriter(String.Format("{0}\\{1}", DbLocation, "tmp_otab_new.txt"));//spreadsheet with WGC_IO Info
 
                 #region Input
 
@@ -96,7 +98,7 @@ namespace Keystone
                 //112345678-2345678-1,000,100000.0,120.0,-360.0,4359,,,,
 
 
-                Manipulate_File(sr1, sw1, dtDataBaseInfo, writeUsageInColumn1, useDesc, useUnits, useGroup, useUsage, IsGap3, ref gapNameDictionary);
+                bool copied = Manipulate_File(sr1, sw1, dtDataBaseInfo, writeUsageInColumn1, useDesc, useUnits, useGroup, useUsage, IsGap3, ref gapNameDictionary);
 
                 #endregion //Input
 
@@ -105,14 +107,18 @@ namespace Keystone
 
                 #endregion //Output
 
-                Manipulate_File(sr2, sw2, dtDataBaseInfo, writeUsageInColumn1, useDesc, useUnits, useGroup, useUsage, IsGap3, ref gapNameDictionary);
-                if (successDialogDisplayed)
+                copied = Manipulate_File(sr2, sw2, dtDataBaseInfo, writeUsageInColumn1, useDesc, useUnits, useGroup, useUsage, IsGap3, ref gapNameDictionary) && copied;
+                if (successDialogDisplayed && copied)
                 {
                     MessageBox.Show("tmp_tab_new.txt and tmp_otab_new.txt successfully created!");
                 }
             }
             catch (Exception ex)
             {
+                sr1?.Close();
+                sr2?.Close();
+                sw1?.Close();
+                sw2?.Close();
                 MessageBox.Show(ex.Message);
             }
         }
@@ -274,9 +280,9 @@ namespace Keystone
         /// <summary>
         /// Copies each line through unchanged unless it has 10 or more fields and field 2 is
         /// exactly "" (a wgc_io line). For those lines, field 8 is rebuilt from the block's
-        /// database info.
+        /// database info. Returns false, after showing the error, when a line fails.
         /// </summary>
-        public static void Manipulate_File(StreamReader sr, StreamWriter sw, DataTable dtDataBaseInfo, bool writeUsageInColumn1, bool checkBoxDesc, bool checkBoxUnits, bool checkBoxGroup, bool checkBoxUsage, bool isGap3, ref SortedDictionary<string, BlockBuilder.gapBlockDescription> gapNameDictionary)
+        public static bool Manipulate_File(StreamReader sr, StreamWriter sw, DataTable dtDataBaseInfo, bool writeUsageInColumn1, bool checkBoxDesc, bool checkBoxUnits, bool checkBoxGroup, bool checkBoxUsage, bool isGap3, ref SortedDictionary<string, BlockBuilder.gapBlockDescription> gapNameDictionary)
         {
             var currentLine = 0;
             try
@@ -299,7 +305,7 @@ namespace Keystone
                         sw.WriteLine(str);
                         continue;
                     }
-                    if (String.Format(CultureInfo.InvariantCulture, sb[2]).CompareTo(check) != 0) //has C code in it
+                    if (String.Format(CultureInfo.InvariantCulture, "{0}", sb[2]).CompareTo(check) != 0) //has C code in it
                     {
                         sw.WriteLine(str);
                         continue;
@@ -313,8 +319,8 @@ namespace Keystone
                         throw new Exception("Category.Block not found in item 6 in the line");
 
                     int le = sb[5].Length;
-                    String Category = String.Format(sb[5].Substring(1, dot - 1));
-                    String BlockName = String.Format(sb[5].Substring(dot + 1, le - dot - 2));
+                    String Category = String.Format("{0}", sb[5].Substring(1, dot - 1));
+                    String BlockName = String.Format("{0}", sb[5].Substring(dot + 1, le - dot - 2));
 
                     string indexBlock = string.Format("{0}.{1}", Category, BlockName);
 
@@ -322,11 +328,11 @@ namespace Keystone
                     String PostFix = string.Empty;
                     if (sb[8].IndexOf(indexBlock, StringComparison.InvariantCultureIgnoreCase) > -1)   //if thereis stuff inbetween the block name and the canape settings
                     {
-                        int stLoc = sb[8].IndexOf(indexBlock) + indexBlock.Length;
+                        int stLoc = sb[8].IndexOf(indexBlock, StringComparison.InvariantCultureIgnoreCase) + indexBlock.Length;
                         // The -1 drops field 8's closing quote from the postfix.
                         if (sb[8].Length - stLoc - 1 > 0) //make sure we're not silly and have a length smaller than zero
                         {
-                            PostFix = String.Format(sb[8].Substring(stLoc, sb[8].Length - stLoc - 1));
+                            PostFix = String.Format("{0}", sb[8].Substring(stLoc, sb[8].Length - stLoc - 1));
                         }
                     }
 
@@ -366,7 +372,7 @@ namespace Keystone
                             // The prefix runs from after the opening quote through the first space
                             // and includes that space. With no space in field 8, the rebuilt field
                             // has no opening quote.
-                            string prefix = String.Format(sb[8].Substring(1, space));
+                            string prefix = String.Format("{0}", sb[8].Substring(1, space));
                             output.AppendFormat("\"{0} ", prefix); //Canape Settings
                         }
 
@@ -392,15 +398,14 @@ namespace Keystone
                             output.Append(PostFix);
                         }
 
-                        // The replacements start at index 1 and stop before the last character, so
-                        // the opening quote and the last character are never changed. The length
-                        // is fixed before each call, so for example a "deg " replacement shifts
-                        // the later range.
-                        output.Replace("°", "deg ", 1, output.Length - 2);
-                        output.Replace(",", ";", 1, output.Length - 2);   //There shouldn't be any commas in from this line since it is a comma seperated files.
+                        // The replacements start at index 1 and run to the end, so only the opening
+                        // quote is never changed. The length is taken again for each call, so for
+                        // example a "deg " replacement widens the later range.
+                        output.Replace("°", "deg ", 1, output.Length - 1);
+                        output.Replace(",", ";", 1, output.Length - 1);   //There shouldn't be any commas in from this line since it is a comma seperated files.
                         // Inner quotes are doubled for CSV. The closing quote is added only
                         // afterwards, so it is not doubled.
-                        output.Replace("\"", "\"\"", 1, output.Length - 2);
+                        output.Replace("\"", "\"\"", 1, output.Length - 1);
                         output.Append(String.Format("\""));
                         sb.RemoveAt(8);  //remove Canape Code
                         sb.Insert(8, output.ToString());
@@ -430,15 +435,17 @@ namespace Keystone
                 sw.Flush();  //finish writing this temp file
                 sw.Close();
                 sr.Close();
+                return true;
             }
             catch (Exception ex)
             {
-                // On any error, the output written so far is flushed and kept, and the rest of the
-                // input file is not copied.
+                // On any error, the output written so far is flushed and kept, the rest of the
+                // input file is not copied, and the caller is told it failed.
                 MessageBox.Show(String.Format("Failed getting the data from {0} on line {1}. Error: {2}.", (sr.BaseStream as FileStream).Name, currentLine, ex.Message), "Spreadsheet Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 sw.Flush();
                 sw.Close();
                 sr.Close();
+                return false;
             }
         }   
     }    

@@ -168,6 +168,21 @@ namespace Keystone.Tests
         }
 
         [Fact]
+        public void TabFilesButtonCopiesALineWithBracesInItsCode()
+        {
+            string tabs = Fixture.Tabs(Path.Combine(dir, "ctl"));
+            File.WriteAllText(Path.Combine(tabs, "tmp_itab.txt"),
+                "header\nC5,AI_FLP,\"if (x) { y = 1; }\",5,0,\"CAT.IN5\",A,LINEAR,\"5.CAT.IN5 x\",0\nC1,AI_FLP,\"\",1,0,\"CAT.IN1\",A,LINEAR,\"1.CAT.IN1 p\",0\nEND OF VARIABLES\n");
+            form.textBoxBlockSource.Text = Fixture.Win(Path.Combine(dir, "ctl", "ctl.GAP4"));
+            form.textBoxTabs.Text = Fixture.Win(tabs);
+
+            List<string> boxes = Fixture.ClosingBoxes(() => form.buttonTabFiles.PerformClick());
+
+            Assert.DoesNotContain(boxes, b => b.StartsWith("Failed getting the data"));
+            Assert.Equal(File.ReadAllLines(Path.Combine(tabs, "tmp_itab.txt")), File.ReadAllLines(Path.Combine(tabs, "tmp_itab_new.txt")));
+        }
+
+        [Fact]
         public void XgapButtonWritesTheControlsCustomCppAndStopsWithoutVisualCpp()
         {
             string tabs = Fixture.Tabs(Path.Combine(dir, "proj", "ctl"));
