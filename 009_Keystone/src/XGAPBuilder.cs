@@ -399,11 +399,12 @@ namespace Keystone
 
         /// <summary>
         /// Reads the input table, then the output table, skipping each header line and stopping at
-        /// END OF VARIABLES. Every line goes to the control list with its model variable from
-        /// column 3. Lines with an empty model variable also go to the XGAP list with the direction
-        /// reversed, because a control input is a simulation output, and the offset is advanced for
-        /// them. The description is taken from the dictionary when the block is present, otherwise
-        /// a new one is made; the column 9 text always replaces the description.
+        /// END OF VARIABLES. A line shorter than nine columns is reported and skipped; every other
+        /// line goes to the control list with its model variable from column 3. Lines with an
+        /// empty model variable also go to the XGAP list with the direction reversed, because a
+        /// control input is a simulation output, and the offset is advanced for them. The
+        /// description is taken from the dictionary when the block is present, otherwise a new one
+        /// is made; the column 9 text always replaces the description.
         /// </summary>
         private static void GetChannelInfoFromTabs(String tabsLocation, ref List<XGAPBuilder.channelInfo> xGapChannelInfo, ref List<XGAPBuilder.channelInfo> controlChannelInfo, ref int xrefoutOffset, SortedDictionary<string, BlockBuilder.gapBlockDescription> descriptionDictionary)
         {
@@ -422,18 +423,20 @@ namespace Keystone
                 XGAPBuilder.channelInfo cinfo = new XGAPBuilder.channelInfo();
                 XGAPBuilder.channelInfo wgcioInfo = new XGAPBuilder.channelInfo();
                 SpreadsheetTools.Find_Fields(buffer, ',', fields, 0);
+                // A line without the nine columns read below is reported and skipped.
+                if (fields.Count() < 9)
+                {
+                    System.Windows.Forms.MessageBox.Show(String.Format("tmp_itab line {0} is too short", lineIndex + 1));
+                    lineIndex++;
+                    continue;
+                }
                 // Channel type is read from column 7; A means analog and B means the other kind.
                 // Any other value reports the problem and stops reading, leaving both lists partly
-                // filled and this reader open.
+                // filled.
                 if (fields[6].Contains("A") || fields[6].Contains("B"))
                     isAnalog = true;
                 else
                     isAnalog = false;
-
-                if (fields.Count() < 8)
-                {
-                    System.Windows.Forms.MessageBox.Show(String.Format("tmp_itab line {0} is too short", lineIndex + 1));
-                }
 
                 StringBuilder tempbuild = new StringBuilder(fields[2]);
 
@@ -453,6 +456,7 @@ namespace Keystone
                 else
                 {
                     MessageBox.Show(String.Format("tmp_itab needs channel type in column 7", lineIndex));
+                    itabFile.Close();
                     return;
                 }
 
@@ -515,14 +519,16 @@ namespace Keystone
                 XGAPBuilder.channelInfo cinfo = new XGAPBuilder.channelInfo();
                 XGAPBuilder.channelInfo wgcioInfo = new XGAPBuilder.channelInfo();
                 SpreadsheetTools.Find_Fields(buffer, ',', fields, 0);
+                if (fields.Count() < 9)
+                {
+                    System.Windows.Forms.MessageBox.Show(String.Format("tmp_otab line {0} is too short", lineIndex + 1));
+                    lineIndex++;
+                    continue;
+                }
                 if (fields[6].Contains("A") || fields[6].Contains("B"))
                     isAnalog = true;
                 else
                     isAnalog = false;
-                if (fields.Count() < 8)
-                {
-                    System.Windows.Forms.MessageBox.Show(String.Format("tmp_otab line {0} is too short", lineIndex + 1));
-                }
 
                 StringBuilder tempbuild = new StringBuilder(fields[2]);
 
@@ -541,6 +547,7 @@ namespace Keystone
                 else
                 {
                     MessageBox.Show(String.Format("tmp_otab needs channel type in column 7", lineIndex));
+                    otabFile.Close();
                     return;
                 }
 

@@ -196,5 +196,27 @@ namespace Keystone.Tests
             Assert.Contains("//Input for CAT.IN1", File.ReadAllText(Path.Combine(dir, "proj", "ctl", "wgc_io", "custom.cpp")));
             Assert.Equal(new[] { "Must install either Visual C++ 6.0 or Visual Studio 2008/2010/2012/2013 to run this utility!" }, boxes);
         }
+
+        [Fact]
+        public void XgapButtonReportsAndSkipsShortTabLines()
+        {
+            string tabs = Fixture.Tabs(Path.Combine(dir, "proj", "ctl"));
+            File.WriteAllText(Path.Combine(tabs, "tmp_itab.txt"),
+                "header\nC1,AI_FLP,\"\",1,0,\"CAT.IN1\",A,LINEAR,\"1.CAT.IN1 inlet pressure\",0\n\nEND OF VARIABLES\n");
+            File.WriteAllText(Path.Combine(tabs, "tmp_otab.txt"),
+                "header\nC2,AO_FLP,\"\",2\nC3,AO_FLP,\"\",3,0,\"CAT.OUT1\",A,LINEAR,\"3.CAT.OUT1 valve demand\",0\nEND OF VARIABLES\n");
+            string xref = Path.Combine(dir, "xref.xlsx");
+            Fixture.Workbook(xref, ("XREFIN", new[] { new object[] { "END_OF_VARS" } }), ("XREFOUT", new[] { new object[] { "END_OF_VARS" } }));
+            form.textBoxXgapTabs.Text = Fixture.Win(tabs);
+            form.textBoxXref.Text = xref;
+
+            List<string> boxes = Fixture.ClosingBoxes(() => form.buttonXgap.PerformClick());
+
+            string cpp = File.ReadAllText(Path.Combine(dir, "proj", "ctl", "wgc_io", "custom.cpp"));
+            Assert.Contains("//Input for CAT.IN1", cpp);
+            Assert.Contains("//Output for CAT.OUT1", cpp);
+            Assert.Equal(new[] { "tmp_itab line 2 is too short", "tmp_otab line 3 is too short",
+                "Must install either Visual C++ 6.0 or Visual Studio 2008/2010/2012/2013 to run this utility!" }, boxes);
+        }
     }
 }
