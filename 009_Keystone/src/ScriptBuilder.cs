@@ -248,6 +248,14 @@ namespace Keystone {
         }
 
         /// <summary>
+        /// "%CD%\" for the .bat to put in front of path, which it writes with "batLocation\"
+        /// removed. A path from another folder keeps its full form and so gets "".
+        /// </summary>
+        private static string CdPrefix(string path, string batLocation) {
+            return Path.IsPathRooted(path.Replace(batLocation + "\\", "")) ? "" : "%CD%\\";
+        }
+
+        /// <summary>
         /// Writes &lt;batLocation&gt;/&lt;batName&gt;.bat. The NCE options are passed as
         /// environment variables so that each start line can reuse the same %...% tokens.
         /// numControls is compared with index-1, so it is the count of extra NCEs, which is 0 when
@@ -340,23 +348,24 @@ namespace Keystone {
 
             sb.Length = 0;
             // The path is made relative by removing "<batLocation>\". A path outside that folder
-            // keeps its full form, and then %CD%\ in front of it gives an invalid path.
+            // keeps its full form, so it gets no %CD%\ in front of it.
             sb.Append(string.Format("@set CE_rel_path={0}", Cntl1.Replace(batLocation + "\\", "")));
             sw.WriteLine(sb);
-            sw.WriteLine("@set CE_file_w_path=\"%CD%\\%CE_rel_path%\"");
+            sw.WriteLine("@set CE_file_w_path=\"{0}%CE_rel_path%\"", CdPrefix(Cntl1, batLocation));
 
             if (usingDynamicIo && CE1DynamicIo != "") {
                 sb.Clear();
                 sb.Append(string.Format("@set Spec_DIO_rel={0}", CE1DynamicIo.Replace(batLocation + "\\", "")));
                 sw.WriteLine(sb);
-                sw.WriteLine("@set Spec_DIO_w_path=/d\"%CD%\\%Spec_DIO_rel%\"");
+                sw.WriteLine("@set Spec_DIO_w_path=/d\"{0}%Spec_DIO_rel%\"", CdPrefix(CE1DynamicIo, batLocation));
             }
             else {
                 sw.WriteLine("@set Spec_DIO_w_path=");
             }
 
-            // The ~1 short name depends on 8.3 names being turned on.
-            sw.WriteLine("@set ipconfig=%netsim%\\ipconf~1\\IPMaintenance.exe");
+            // Demo mode copied the tool into the bin folder. Otherwise the ~1 short name depends
+            // on 8.3 names being turned on.
+            sw.WriteLine("@set ipconfig=%netsim%\\{0}\\IPMaintenance.exe", demo ? netsimLocation.ToString() : "ipconf~1");
 
             sw.WriteLine("");
             if (specifyIP) {
@@ -411,7 +420,7 @@ namespace Keystone {
                     sb.Clear();
                     sb.Append(string.Format("@set Spec_DIO_rel={0}", CEDynamicIo[index - 2].Text.Replace(batLocation + "\\", "")));
                     sw.WriteLine(sb);
-                    sw.WriteLine("@set Spec_DIO_w_path=/d\"%CD%\\%Spec_DIO_rel%\"");
+                    sw.WriteLine("@set Spec_DIO_w_path=/d\"{0}%Spec_DIO_rel%\"", CdPrefix(CEDynamicIo[index - 2].Text, batLocation));
                 }
                 else {
                     sw.WriteLine("@set Spec_DIO_w_path=");
@@ -421,7 +430,7 @@ namespace Keystone {
                 sb.Length = 0;
                 sb.Append(string.Format("@set CE_rel_path={0}", textBox.Text.Replace(batLocation + "\\", "")));
                 sw.WriteLine(sb);
-                sw.WriteLine("@set CE_file_w_path=\"%CD%\\%CE_rel_path%\"");
+                sw.WriteLine("@set CE_file_w_path=\"{0}%CE_rel_path%\"", CdPrefix(textBox.Text, batLocation));
                 sw.WriteLine("REM Increase these sleep times if the Control Executives are not opening in the correct order");
                 // Start order depends only on this fixed delay, since a batch script cannot wait
                 // on the NCE semaphores.
@@ -451,10 +460,12 @@ namespace Keystone {
                 sb.Append(string.Format("@set CE_rel_mdl={0}", mdlName.Replace(batLocation + "\\", "")));
                 sw.WriteLine(sb);
                 sb.Length = 0;
-                sb.Append(string.Format("@set CE_rel_mdl_path={0}", Path.GetDirectoryName(mdlName).Replace(batLocation + "\\", "")));
+                // The folder is taken with its closing backslash, so the script folder itself
+                // becomes "" rather than keeping its full form.
+                sb.Append(string.Format("@set CE_rel_mdl_path={0}", (Path.GetDirectoryName(mdlName) + "\\").Replace(batLocation + "\\", "")));
                 sw.WriteLine(sb);
-                sw.WriteLine("@set CE_model_w_path=%CD%\\%CE_rel_mdl%");
-                sw.WriteLine("@set CE_mdl_path=%CD%\\%CE_rel_mdl_path%");
+                sw.WriteLine("@set CE_model_w_path={0}%CE_rel_mdl%", CdPrefix(mdlName, batLocation));
+                sw.WriteLine("@set CE_mdl_path={0}%CE_rel_mdl_path%", CdPrefix(Path.GetDirectoryName(mdlName) + "\\", batLocation));
                 // /D makes the model's own folder the working directory, so the DLLs copied next
                 // to it are found.
                 sw.WriteLine("start \"Model\" /D\"%CE_mdl_path%\" %Models_minimize% \"%CE_model_w_path%\"");
@@ -465,10 +476,10 @@ namespace Keystone {
                 sb.Append(string.Format("@set CE_rel_mdl={0}", textBox.Text.Replace(batLocation + "\\", "")));
                 sw.WriteLine(sb);
                 sb.Length = 0;
-                sb.Append(string.Format("@set CE_rel_mdl_path={0}", Path.GetDirectoryName(textBox.Text).Replace(batLocation + "\\", "")));
+                sb.Append(string.Format("@set CE_rel_mdl_path={0}", (Path.GetDirectoryName(textBox.Text) + "\\").Replace(batLocation + "\\", "")));
                 sw.WriteLine(sb);
-                sw.WriteLine("@set CE_model_w_path=%CD%\\%CE_rel_mdl%");
-                sw.WriteLine("@set CE_mdl_path=%CD%\\%CE_rel_mdl_path%");
+                sw.WriteLine("@set CE_model_w_path={0}%CE_rel_mdl%", CdPrefix(textBox.Text, batLocation));
+                sw.WriteLine("@set CE_mdl_path={0}%CE_rel_mdl_path%", CdPrefix(Path.GetDirectoryName(textBox.Text) + "\\", batLocation));
                 sw.WriteLine("start \"Model\" /D\"%CE_mdl_path%\" %Models_minimize% \"%CE_model_w_path%\"");
             }
 
@@ -537,7 +548,8 @@ namespace Keystone {
             sw.WriteLine("$NewAppPath = split-path -parent $MyInvocation.MyCommand.Definition");
 
             // All paths are set as variables at the top and joined with $NewAppPath later, which
-            // lets the script run from any current directory.
+            // lets the script run from any current directory. Path.Combine keeps a path from
+            // another folder, which stays absolute, as it is.
             sw.WriteLine("[string]$NCE1_rel_path = \"{0}\"", Cntl1.Replace(batLocation + "\\", ""));
 
             index = 2;
@@ -721,14 +733,14 @@ namespace Keystone {
             sb.Append(startControls && !mdlExists ? "\"/s\"" : "''");
             sw.WriteLine("[string]$NCE_start = {0}", sb.ToString());
 
-            sw.WriteLine("[string]$NCE_file_w_path = '\"' +($NewAppPath + \"\\\" + $NCE1_rel_path) + '\"'");
+            sw.WriteLine("[string]$NCE_file_w_path = '\"' + [System.IO.Path]::Combine($NewAppPath, $NCE1_rel_path) + '\"'");
 
 
             sb.Clear();
             // The /d argument is built with a leading space. ' ' is used when there is no file, so
             // the argument list keeps a fixed shape.
             if(usingDynamicIo) {
-                sb.Append(string.Format("' /d\"' + ($NewAppPath + \"\\\" + $Spec_DIO1_rel) + '\"'"));
+                sb.Append(string.Format("' /d\"' + [System.IO.Path]::Combine($NewAppPath, $Spec_DIO1_rel) + '\"'"));
             }
             else {
                 sb.Append("''");
@@ -741,7 +753,8 @@ namespace Keystone {
             sw.WriteLine("   [string]$NCE_Spec_DIO = {0}", sb.ToString());
             sw.WriteLine("}");
 
-            sw.WriteLine("[string]$ipconfig = $env:NetSim + \"ipconf~1\\IPMaintenance.exe\"");
+            // Demo mode copied the tool into the bin folder.
+            sw.WriteLine("[string]$ipconfig = $env:NetSim + \"{0}\\IPMaintenance.exe\"", demo ? netsimLocation.ToString() : "ipconf~1");
             sw.WriteLine("[string]$NCE_executable = $env:NetSim + \"Programfiles/bin/NetSimCE.exe\"");
             sw.WriteLine("[string]$MM_executable = $env:NetSim + \"Programfiles/bin/ModelManager.exe\"");
             sw.WriteLine("");
@@ -797,13 +810,13 @@ namespace Keystone {
                 sb.Length = 0;
                 sw.WriteLine(sb);
 
-                sw.WriteLine("$NCE_file_w_path = '\"' + ($NewAppPath + \"\\\" + $NCE{0}_rel_path) + '\"'", index);
+                sw.WriteLine("$NCE_file_w_path = '\"' + [System.IO.Path]::Combine($NewAppPath, $NCE{0}_rel_path) + '\"'", index);
                 if (usingDynamicIo) {
                     sw.WriteLine("if ($Spec_DIO{0}_rel -eq \"\")", index);
                     sw.WriteLine("   {$NCE_Spec_DIO = ' '}");
                     sw.WriteLine("else");
                     sw.WriteLine("{");
-                    sw.WriteLine("   $NCE_Spec_DIO = ' /d\"' + ($NewAppPath + \"\\\" + $Spec_DIO{0}_rel) + '\"'", index);
+                    sw.WriteLine("   $NCE_Spec_DIO = ' /d\"' + [System.IO.Path]::Combine($NewAppPath, $Spec_DIO{0}_rel) + '\"'", index);
                     sw.WriteLine("}");
                 }
                 else {
@@ -841,11 +854,12 @@ namespace Keystone {
                     sw.WriteLine("pause");
                 }
 
-                // Only batLocation itself is removed, so the path keeps a leading backslash.
-                // Joining it with "\" then gives a double separator, which Windows accepts.
-                sw.WriteLine("[string]$NCE_rel_mdl_path=\"{0}\"", Path.GetDirectoryName(mdlName).Replace(batLocation, ""));
-                sw.WriteLine("[string]$NCE_model_w_path = ($NewAppPath + \"\\\" + $NCE1_rel_mdl)");
-                sw.WriteLine("[string]$NCE_mdl_path = ($NewAppPath + \"\\\" + $NCE_rel_mdl_path)");
+                // The folder is taken with its closing backslash, so the script folder itself
+                // becomes "" and a subfolder keeps no leading backslash, which Combine would read
+                // as a root.
+                sw.WriteLine("[string]$NCE_rel_mdl_path=\"{0}\"", (Path.GetDirectoryName(mdlName) + "\\").Replace(batLocation + "\\", ""));
+                sw.WriteLine("[string]$NCE_model_w_path = [System.IO.Path]::Combine($NewAppPath, $NCE1_rel_mdl)");
+                sw.WriteLine("[string]$NCE_mdl_path = [System.IO.Path]::Combine($NewAppPath, $NCE_rel_mdl_path)");
 
                 sw.WriteLine("Try");
                 sw.WriteLine("{");
@@ -870,17 +884,16 @@ namespace Keystone {
             index = 1;
             foreach (TextBox textBox in model) {
                 index++;
-                sw.WriteLine("[string]$NCE_rel_mdl_path=\"{0}\"", Path.GetDirectoryName(textBox.Text).Replace(batLocation, ""));
-                sw.WriteLine("[string]$NCE_model_w_path = ($NewAppPath + \"\\\" + $NCE{0}_rel_mdl)", index);
-                sw.WriteLine("[string]$NCE_mdl_path = ($NewAppPath + \"\\\" + $NCE_rel_mdl_path)");
+                sw.WriteLine("[string]$NCE_rel_mdl_path=\"{0}\"", (Path.GetDirectoryName(textBox.Text) + "\\").Replace(batLocation + "\\", ""));
+                sw.WriteLine("[string]$NCE_model_w_path = [System.IO.Path]::Combine($NewAppPath, $NCE{0}_rel_mdl)", index);
+                sw.WriteLine("[string]$NCE_mdl_path = [System.IO.Path]::Combine($NewAppPath, $NCE_rel_mdl_path)");
                 sw.WriteLine("$modelBaseName = [System.IO.Path]::GetFileNameWithoutExtension($NCE{0}_rel_mdl)", index);
                 sw.WriteLine("Try");
                 sw.WriteLine("{");
                 sw.WriteLine("    Start-Process $NCE_model_w_path -PassThru -WorkingDirectory $NCE_mdl_path -WindowStyle $Models_minimize | Out-Null");
                 sw.WriteLine("    Get-Process $modelBaseName | Out-Null");
-                // This prints index + 1, so the number shown is one more than the
-                // $NCE{index}_rel_mdl slot being started.
-                sw.WriteLine("    \"Model {0} Started\"", index + 1);
+                // index is the model's number, the same as its $NCE{index}_rel_mdl slot.
+                sw.WriteLine("    \"Model {0} Started\"", index);
                 sw.WriteLine("}");
                 sw.WriteLine("Catch");
                 sw.WriteLine("{");
@@ -902,7 +915,7 @@ namespace Keystone {
             index = 1;
             foreach (TextBox textBox in externalProgram) {
                 sw.WriteLine("");
-                sw.WriteLine("Start-Process $Program{0}", index);
+                sw.WriteLine("Start-Process ([System.IO.Path]::Combine($NewAppPath, $Program{0}))", index);
                 index++;
             }
 

@@ -34,7 +34,9 @@ namespace Keystone.Tests
             form.textBoxScriptName.Text = "viaForm";
             form.textBoxNce1Control.Text = NewFile("c1.ctl");
             form.textBoxNce1Ip.Text = "10.0.0.1";
-            form.textBoxNce1DynamicIo.Text = NewFile("io1.xlsx");
+            // A workbook from another folder keeps its full path.
+            string io1 = Fixture.Win(Path.Combine(Fixture.NetSim, "Programfiles", "bin", "IO_Starter.xlsx"));
+            form.textBoxNce1DynamicIo.Text = io1;
             form.textBoxModel.Text = NewFile("plant.exe");
             form.buttonAddNce.PerformClick();
             TextBox[] nce2 = form.flowLayoutPanelRows.Controls[0].Controls.OfType<TextBox>().ToArray();
@@ -49,13 +51,46 @@ namespace Keystone.Tests
             Assert.Contains("%ipconfig% add 10.0.0.1 255.255.0.0 add 10.0.0.2 255.255.0.0", bat);
             Assert.Equal(2, bat.Count(line => line.StartsWith("start %CE_minimize% Programfiles\\bin/NetSimCE.exe ")));
             Assert.Contains("@set CE_rel_path=c2.ctl", bat);
+            Assert.Contains("@set CE_file_w_path=\"%CD%\\%CE_rel_path%\"", bat);
+            Assert.Contains("@set Spec_DIO_rel=" + io1, bat);
+            Assert.Contains("@set Spec_DIO_w_path=/d\"%Spec_DIO_rel%\"", bat);
             Assert.Contains("@set CE_rel_mdl=plant.exe", bat);
             Assert.Contains("start \"Model\" /D\"%CE_mdl_path%\" %Models_minimize% \"%CE_model_w_path%\"", bat);
             string[] ps1 = File.ReadAllLines(Path.Combine(dir, "viaForm.ps1"));
             Assert.Contains("$Process = Start-Process \"$ipconfig\" -PassThru -ArgumentList \"add 10.0.0.1 255.255.0.0 add 10.0.0.2 255.255.0.0\"", ps1);
             Assert.Contains("Start-Process $NCE_executable -ArgumentList \"$NCE_demo $NCE_internal $NCE_start_comm $NCE_start_ATcomm $Spec_IP1 $NCE_Spec_DIO 1 $NCE_file_w_path\" -WindowStyle $NCE_minimize", ps1);
             Assert.Contains("[string]$NCE2_rel_path = \"c2.ctl\"", ps1);
+            Assert.Contains("[string]$Spec_DIO1_rel = \"" + io1 + "\"", ps1);
+            Assert.Contains("   [string]$NCE_Spec_DIO = ' /d\"' + [System.IO.Path]::Combine($NewAppPath, $Spec_DIO1_rel) + '\"'", ps1);
             Assert.Contains("[string]$NCE1_rel_mdl=\"plant.exe\"", ps1);
+        }
+
+        [Fact]
+        public void DemoScriptsCallTheIpToolCopiedIntoTheBinFolder()
+        {
+            // A NetSim folder with the files the demo copies into the script folder.
+            string netSim = Path.Combine(dir, "netsim");
+            foreach (string file in new[] { "mfc140.dll", "msvcp140.dll", "vcruntime140.dll", "netsimce.exe", "perl.exe", "perl100.dll", "perlglob.exe", "perlis.dll",
+                    "sm2wgc.dll", "wgcintfc.dll", "sleep.exe", "Encryption.dll", "Encryption_nat.dll", "LicenseAuthorization.dll", "LicenseAuthorization_nat.dll",
+                    "Utility.dll", "Sid.dll", "SidFileParser.dll", "EPPlus.dll", "GoToGap.dll", "GAPAPI.dll", "XlsxReadWrite.dll" }.Select(f => Path.Combine(netSim, "Programfiles", "bin", f))
+                .Concat(new[] { "AT.exe", "AT Help.chm", "IpControl.dll", "RichTextBoxPrintCtrl.dll", "TextBoxAscii.dll", "XmlReader.dll" }.Select(f => Path.Combine(netSim, "AT", f)))
+                .Append(Path.Combine(netSim, "IP Configurator", "IPMaintenance.exe")))
+            {
+                Directory.CreateDirectory(Path.GetDirectoryName(file));
+                File.WriteAllText(file, "");
+            }
+            form.textBoxScriptLocation.Text = Fixture.Win(dir);
+            form.textBoxScriptName.Text = "demo";
+            form.textBoxNce1Control.Text = NewFile("c1.ctl");
+            form.textBoxNce1Ip.Text = "10.0.0.1";
+            form.checkBoxDemo.Checked = form.checkBoxSpecifyIp.Checked = true;
+            Environment.SetEnvironmentVariable("NetSim", Fixture.Win(netSim) + "\\");
+            try { form.buttonBuildBat.PerformClick(); form.buttonBuildPs1.PerformClick(); }
+            finally { Environment.SetEnvironmentVariable("NetSim", null); }
+
+            Assert.True(File.Exists(Path.Combine(dir, "programfiles", "bin", "IPMaintenance.exe")));
+            Assert.Contains("@set ipconfig=%netsim%\\programfiles\\bin\\IPMaintenance.exe", File.ReadAllLines(Path.Combine(dir, "demo.bat")));
+            Assert.Contains("[string]$ipconfig = $env:NetSim + \"programfiles\\bin\\IPMaintenance.exe\"", File.ReadAllLines(Path.Combine(dir, "demo.ps1")));
         }
 
         [Fact]
@@ -131,21 +166,6 @@ namespace Keystone.Tests
         }
 
         [Fact]
-        public void TabFilesButtonWritesTheNewTabFilesBesideTheOriginals()
-        {
-            string tabs = Fixture.Tabs(Path.Combine(dir, "ctl"));
-            form.textBoxBlockSource.Text = Fixture.Win(Path.Combine(dir, "ctl", "ctl.GAP4"));
-            form.textBoxTabs.Text = Fixture.Win(tabs);
-
-            List<string> boxes = Fixture.ClosingBoxes(() => form.buttonTabFiles.PerformClick());
-
-            Assert.Contains("tmp_tab_new.txt and tmp_otab_new.txt successfully created!", boxes);
-            // With no block table (no GAP here) each channel line is copied as it is.
-            Assert.Equal(File.ReadAllLines(Path.Combine(tabs, "tmp_itab.txt")), File.ReadAllLines(Path.Combine(tabs, "tmp_itab_new.txt")));
-            Assert.Equal(File.ReadAllLines(Path.Combine(tabs, "tmp_otab.txt")), File.ReadAllLines(Path.Combine(tabs, "tmp_otab_new.txt")));
-        }
-
-        [Fact]
         public void DynamicIoKeepsAQuotedFieldAfterAnEmptyOneAndFillsTheBlockMap()
         {
             string tabs = Fixture.Tabs(Path.Combine(dir, "ctl"));
@@ -165,6 +185,21 @@ namespace Keystone.Tests
             var inputs = new DataTable();
             XlsxReadWrite.ReadExcel(Path.Combine(dir, "new.xlsx"), "Gap Inputs", true, inputs);
             Assert.Equal("1.CAT.IN1 inlet pressure, upstream", inputs.Rows[0]["Description"]);
+        }
+
+        [Fact]
+        public void TabFilesButtonWritesTheNewTabFilesBesideTheOriginals()
+        {
+            string tabs = Fixture.Tabs(Path.Combine(dir, "ctl"));
+            form.textBoxBlockSource.Text = Fixture.Win(Path.Combine(dir, "ctl", "ctl.GAP4"));
+            form.textBoxTabs.Text = Fixture.Win(tabs);
+
+            List<string> boxes = Fixture.ClosingBoxes(() => form.buttonTabFiles.PerformClick());
+
+            Assert.Contains("tmp_tab_new.txt and tmp_otab_new.txt successfully created!", boxes);
+            // With no block table (no GAP here) each channel line is copied as it is.
+            Assert.Equal(File.ReadAllLines(Path.Combine(tabs, "tmp_itab.txt")), File.ReadAllLines(Path.Combine(tabs, "tmp_itab_new.txt")));
+            Assert.Equal(File.ReadAllLines(Path.Combine(tabs, "tmp_otab.txt")), File.ReadAllLines(Path.Combine(tabs, "tmp_otab_new.txt")));
         }
 
         [Fact]
