@@ -197,7 +197,7 @@ namespace Keystone
         /// </summary>
         private static void Write_predictedTabs(string wgc_ioPath, List<XGAPBuilder.channelInfo> inputInfo, List<XGAPBuilder.channelInfo> outputInfo)
         {
-            System.IO.StreamWriter predictedIn, predictedOut;  //.txt files with the predicted labels for the .csv output dump file.
+            System.IO.StreamWriter predictedIn = null, predictedOut;  //.txt files with the predicted labels for the .csv output dump file.
             try
             {
                 predictedIn = new System.IO.StreamWriter(String.Format("{0}\\{1}", wgc_ioPath, "predicted inputs.txt"));
@@ -205,9 +205,8 @@ namespace Keystone
             }
             catch
             {
-                // Show(text, caption) is called, so the path appears as the caption and the {0}
-                // stays literal in the text.
-                System.Windows.Forms.MessageBox.Show("Couldn't create the tab info tabs in {0} ", wgc_ioPath);
+                predictedIn?.Close();
+                System.Windows.Forms.MessageBox.Show(String.Format("Couldn't create the tab info tabs in {0} ", wgc_ioPath));
                 return;
             }
 
@@ -245,7 +244,7 @@ namespace Keystone
                     outputInfo.Add(ch);
             }
 
-            System.IO.StreamWriter customC, customH;
+            System.IO.StreamWriter customC = null, customH;
             try
             {
                 System.IO.Directory.CreateDirectory(wgc_ioPath);
@@ -254,7 +253,8 @@ namespace Keystone
             }
             catch
             {
-                System.Windows.Forms.MessageBox.Show("Couldn't create the wgc_io files for {0} ", wgc_ioPath);
+                customC?.Close();
+                System.Windows.Forms.MessageBox.Show(String.Format("Couldn't create the wgc_io files for {0} ", wgc_ioPath));
                 return;
             }
             // custom.cpp includes custom.h, and the header defines the name tables and counts, so
@@ -370,7 +370,7 @@ namespace Keystone
                 }
             }
 
-            System.IO.StreamWriter build;
+            System.IO.StreamWriter build = null;
             try
             {
 
@@ -385,6 +385,7 @@ namespace Keystone
             }
             catch (System.Exception ex)
             {
+                build?.Close();
                 System.Windows.Forms.MessageBox.Show(ex.Message);
                 return false;
             }
@@ -402,13 +403,15 @@ namespace Keystone
             build.Flush();
             build.Close();
 
-            System.Diagnostics.Process b = new System.Diagnostics.Process();
-            b.StartInfo.FileName = String.Format("{0}\\build.bat", wgc_ioPath);
-            b.StartInfo.WorkingDirectory = wgc_ioPath;
+            using (System.Diagnostics.Process b = new System.Diagnostics.Process())
+            {
+                b.StartInfo.FileName = String.Format("{0}\\build.bat", wgc_ioPath);
+                b.StartInfo.WorkingDirectory = wgc_ioPath;
 
-            // Blocks the calling thread until the batch finishes, with no timeout.
-            b.Start();
-            b.WaitForExit();
+                // Blocks the calling thread until the batch finishes, with no timeout.
+                b.Start();
+                b.WaitForExit();
+            }
 
 
             //check that the custom.cpp modified time is greater than the wgc_io.dll time.

@@ -197,7 +197,7 @@ namespace Keystone
         /// </summary>
         private static void Write_predictedTabs(string wgc_ioPath, List<channelInfo> inputInfo, List<channelInfo> outputInfo)
         {
-            StreamWriter inputs;
+            StreamWriter inputs = null;
             StreamWriter outputs;
             try
             {
@@ -206,6 +206,7 @@ namespace Keystone
             }
             catch
             {
+                inputs?.Close();
                 MessageBox.Show(string.Format("Couldn't create the tab info tabs in {0} ", wgc_ioPath));
                 return;
             }
@@ -228,24 +229,26 @@ namespace Keystone
 
         /// <summary>
         /// Writes custom.cpp and custom.h for one location. GetSwitchInfo is emitted first, and the
-        /// input and output sections follow.
+        /// input and output sections follow. Returns false, after a message box, when the files
+        /// can't be created.
         /// </summary>
-        private static void Write_spreadsheetCppFiles(string wgc_ioPath, List<channelInfo> inputInfo, List<channelInfo> outputInfo, bool useXrefin)
+        private static bool Write_spreadsheetCppFiles(string wgc_ioPath, List<channelInfo> inputInfo, List<channelInfo> outputInfo, bool useXrefin)
         {
-            StreamWriter custom_cpp;
+            StreamWriter custom_cpp = null;
             StreamWriter custom_h;
             try
             {
                 // Creates the folder before the writers open files in it. If this step fails,
-                // nothing is written and no error reaches the caller apart from the message box.
+                // nothing is written and the caller is told after the message box.
                 Directory.CreateDirectory(wgc_ioPath);
                 custom_cpp = new StreamWriter(string.Format(@"{0}\custom.cpp", wgc_ioPath));
                 custom_h = new StreamWriter(string.Format(@"{0}\custom.h", wgc_ioPath));
             }
             catch
             {
+                custom_cpp?.Close();
                 MessageBox.Show(string.Format("Couldn't create the wgc_io files for {0} ", wgc_ioPath));
-                return;
+                return false;
             }
 
             //Write the stuff at the beginning of the cpp file.
@@ -312,15 +315,14 @@ namespace Keystone
             custom_h.Flush();
             custom_h.Close();
 
-            
-
+            return true;
             }
 
         /// <summary>
         /// Builds one DLL per location in wgc_ioLocation_C, pairing each with the lists at the same
         /// position in inputInfoList and outputInfoList. It then builds the model location, but
-        /// only when wgc_ioLocation_M is not empty. It stops and returns false at the first failed
-        /// build.
+        /// only when wgc_ioLocation_M is not empty. It stops and returns false at the first location
+        /// whose files can't be written or whose build fails.
         /// </summary>
         public static bool buildWgcioDlls(List<string> wgc_ioLocation_C, string wgc_ioLocation_M, List<channelInfo> inputInfoAlphabetical, 
                                           List<channelInfo> outputInfoAlphabetical, List< List<channelInfo>> inputInfoList, 
@@ -329,9 +331,10 @@ namespace Keystone
             int index = 0;
             foreach (string wgcioLoc in wgc_ioLocation_C)
             {
-                // A file-write failure is not seen here, only shown in a message box, so buildDll
-                // may still run and its timestamp check decides the result.
-                Write_spreadsheetCppFiles(wgcioLoc, inputInfoList[index], outputInfoList[index], useXrefin );
+                // A failure to create the files stops here, so an older DLL isn't built on and
+                // passed by the timestamp check.
+                if (!Write_spreadsheetCppFiles(wgcioLoc, inputInfoList[index], outputInfoList[index], useXrefin ))
+                    return false;
                 if (!buildDll(wgc_ioLocation_C[index]))
                     return false;
                 index++;
@@ -339,7 +342,8 @@ namespace Keystone
             if (!wgc_ioLocation_M.Equals(""))
             {
                 // The model location always uses rcdata, whatever useXrefin is.
-                Write_spreadsheetCppFiles(wgc_ioLocation_M, inputInfoAlphabetical, outputInfoAlphabetical, false);
+                if (!Write_spreadsheetCppFiles(wgc_ioLocation_M, inputInfoAlphabetical, outputInfoAlphabetical, false))
+                    return false;
                 if (!buildDll(wgc_ioLocation_M))
                     return false;
                 // The predicted lists are written only after the model DLL builds successfully.
@@ -385,7 +389,7 @@ namespace Keystone
             }
 
             //Create the directory and build.bat file.
-            StreamWriter batFile;
+            StreamWriter batFile = null;
             try
             {
                 batFile = new StreamWriter(string.Format(@"{0}\build.bat", wgc_ioPath));
@@ -398,6 +402,7 @@ namespace Keystone
             }
             catch (Exception e)
             {
+                batFile?.Close();
                 MessageBox.Show(e.Message);
                 return false;
             }
@@ -420,13 +425,15 @@ namespace Keystone
                 return false;
             }
 
-            Process compiler = new Process();
-            compiler.StartInfo.FileName = string.Format(@"{0}\build.bat", wgc_ioPath);
-            compiler.StartInfo.WorkingDirectory = wgc_ioPath;
-            // The batch file runs from wgc_ioPath, so the relative custom.cpp and debug paths
-            // resolve there.
-            compiler.Start();
-            compiler.WaitForExit();
+            using (Process compiler = new Process())
+            {
+                compiler.StartInfo.FileName = string.Format(@"{0}\build.bat", wgc_ioPath);
+                compiler.StartInfo.WorkingDirectory = wgc_ioPath;
+                // The batch file runs from wgc_ioPath, so the relative custom.cpp and debug paths
+                // resolve there.
+                compiler.Start();
+                compiler.WaitForExit();
+            }
 
             cppWriteTime = File.GetLastWriteTime(string.Format(@"{0}\custom.cpp", wgc_ioPath));
             // A missing DLL gives the minimum file time, which fails this check. The same is true
