@@ -363,9 +363,9 @@ namespace Keystone
                                 {
                                     descriptionUnits.Append(comment);
                                 }
-                                // The range starts at index 1 and covers Length-2 characters, so
-                                // the first and last characters are never replaced.
-                                descriptionUnits.Replace("°", "deg ", 1, (descriptionUnits.Length - 2));
+                                // The range starts at index 1 and runs to the end, so only the
+                                // first character is never replaced.
+                                descriptionUnits.Replace("°", "deg ", 1, (descriptionUnits.Length - 1));
 
                                 descriptionUnits.Append(" ");
                                 // Field 8 is replaced with the built description. Only the
