@@ -164,8 +164,8 @@ Module MMI32OCX_Module
         mins = CLng(t - (hrs * 3600)) \ 60
         sec = CInt(t - (hrs * 3600) - (mins * 60))
 		If Not b24 Then
-			If (hrs > 12) Then
-				hrs = hrs - 12
+			If (hrs >= 12) Then
+				If (hrs > 12) Then hrs = hrs - 12
 				ampm = " PM"
 			End If
 		End If

@@ -45,4 +45,12 @@ Public Class MMI32AxControlTests
         Assert.True(PumpUntil(Function() bDisConnected))
     End Sub
 
+    <Fact>
+    Public Sub TimeStrOfTwelveHourFormat()
+        Assert.Equal("11:59:59 AM", MMI32OCX_Module.TimeStr(43199, False))
+        Assert.Equal("12:00:00 PM", MMI32OCX_Module.TimeStr(43200, False))
+        Assert.Equal("12:30:00 PM", MMI32OCX_Module.TimeStr(45000, False))
+        Assert.Equal("01:00:00 PM", MMI32OCX_Module.TimeStr(46800, False))
+    End Sub
+
 End Class
