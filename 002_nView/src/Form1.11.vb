@@ -239,8 +239,7 @@ Partial Public Class Form1
     End Sub
 
     Public Sub SaveCMD(ByVal szCmdFileName As String, ByVal bAllTabs As Boolean)
-        ' This handler covers only the file open and the header lines. After On Error GoTo 0, an
-        ' error while writing rows goes to the caller.
+        ' This handler covers the whole export, so an error while writing rows also closes the file.
         On Error GoTo ErrorSave
         Dim dt As System.DateTime
         Dim dr As DataRow
@@ -253,7 +252,6 @@ Partial Public Class Form1
         ' The header date uses the short date format of the current culture.
         PrintLine(1, "!nView Command File Export Created " & dt.ToShortDateString)
         PrintLine(1)
-        On Error GoTo 0
         If (bAllTabs) Then
         Else
             ' Only the rows in DataView1, meaning the current tab's view, are written.

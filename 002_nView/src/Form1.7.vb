@@ -412,9 +412,8 @@ ErrExit:        ' this case indicates of selected line is not valid.
     End Sub
 
     Private Sub MenuExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuExit.Click
-        If MsgBoxResult.Cancel <> CheckModifiedFlag() Then
-            End
-        End If
+        ' Form1_FormClosing asks about modified data, and Form1_Closing saves the configuration.
+        Me.Close()
     End Sub
 
     Private Sub MenuReconnect_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuReconnect.Click
@@ -475,8 +474,9 @@ ErrExit:        ' this case indicates of selected line is not valid.
         szPrompt = "Wildcards (*) at beginning or end of expression is allowed, but not in middle of expression.  Use *.* to remove filter."
         szFilter = InputBox(szPrompt, szTitle, "*.*")
         szFilter = szFilter.Trim()
+        ' Cancel or an empty entry, like *.*, removes the filter.
         Select Case szFilter
-            Case "*.*"
+            Case "*.*", ""
                 szFilter = ""
             Case Else
                 ' Single quotes are doubled so the text stays inside the LIKE literal. Example:
@@ -530,8 +530,6 @@ ErrExit:        ' this case indicates of selected line is not valid.
 
         '"Modified" flag checked before delete, else do it twice
         Select Case CheckModifiedFlag()
-            Case MsgBoxResult.Yes
-                FileSave()
             Case MsgBoxResult.Cancel
                 Return
         End Select
@@ -599,8 +597,6 @@ ErrExit:        ' this case indicates of selected line is not valid.
 
         '"Modified" flag checked before delete, else do it twice
         Select Case CheckModifiedFlag()
-            Case MsgBoxResult.Yes
-                FileSave()
             Case MsgBoxResult.Cancel
                 Return
         End Select
@@ -618,16 +614,14 @@ ErrExit:        ' this case indicates of selected line is not valid.
         ' "Modified" flag checked before delete, else do it twice
         If bShowOk Then
             Select Case CheckModifiedFlag()
-                Case MsgBoxResult.Yes
-                    FileSave()
                 Case MsgBoxResult.Cancel
                     Return
             End Select
 
         End If
 
-        szFullFileName = szFile
-        If System.IO.File.Exists(szFullFileName) Then
+        If System.IO.File.Exists(szFile) Then
+            szFullFileName = szFile
             ClearData()                     ' Remove all data before adding stuff.
             ' 10Test is hidden while rows are replaced, then restored to its earlier state after
             ' the grid is rebuilt.
@@ -636,7 +630,12 @@ ErrExit:        ' this case indicates of selected line is not valid.
             If bCheckBoxState Then ShowHide10Test()
             SetLoading(True)                ' Pause drawing of Grid while Loading, else it's awful slow
 
-            nViewData.ReadXml(szFullFileName)
+            Try
+                nViewData.ReadXml(szFullFileName)
+            Catch ex As Exception
+                MessageBox.Show("File: " & szFullFileName & " could not be read." & vbCrLf & ex.Message, _
+                                "File Open Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End Try
 
             ' Check for Metasim 32 File format, and import if necessary
             Dim bRet As Boolean = False
@@ -670,7 +669,7 @@ ErrExit:        ' this case indicates of selected line is not valid.
             ' The recent-file list is updated only when the file exists.
             UpdateMRU(szFullFileName)       ' Update Most Recently Used file menulist
         Else
-            MessageBox.Show("File: " & szFullFileName & " not found.", "File Open Error", _
+            MessageBox.Show("File: " & szFile & " not found.", "File Open Error", _
                                 MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
 
@@ -715,8 +714,8 @@ ErrExit:        ' this case indicates of selected line is not valid.
     End Sub             ' SaveXML()
 
     Private Function CheckModifiedFlag() As MsgBoxResult
-        ' Returns No without asking when nothing is modified. A Yes answer saves here; callers
-        ' abort only on Cancel.
+        ' Returns No without asking when nothing is modified. A Yes answer saves here, and a save
+        ' that is cancelled or fails returns Cancel; callers abort only on Cancel.
         CheckModifiedFlag = MsgBoxResult.No
         Dim szPrompt As String = "The current file has been modified. Would you like to Save changes?"
 
@@ -724,6 +723,7 @@ ErrExit:        ' this case indicates of selected line is not valid.
             CheckModifiedFlag = MsgBox(szPrompt, MsgBoxStyle.YesNoCancel)
             If CheckModifiedFlag = MsgBoxResult.Yes Then
                 FileSave()
+                If flgModified Then CheckModifiedFlag = MsgBoxResult.Cancel
             End If
         End If
 

@@ -146,11 +146,11 @@ Partial Public Class Form1
             If (nNumExtraRows < nTenTestMax) And (nc > nNumExtraRows) Then
                 ' Get the sort order back 
                 SetFilter(szCurSys, "")
-                ' Number the rows from 0 to DataView.Count
+                ' Number the first nTenTestMax rows from 0; the rows after them are untagged.
                 For i = 0 To DataView1.Count
                     dr = GetRowFromIndex(i)
                     If Not IsNothing(dr) Then
-                        dr("idTenTest") = i
+                        dr("idTenTest") = IIf(i < nTenTestMax, i, -1)
                     End If
                 Next
 
@@ -467,7 +467,7 @@ Partial Public Class Form1
             Return Nothing
         End If
 
-        If RowIndex < 0 Or RowIndex > bm.Count Then 'invalid row index
+        If RowIndex < 0 Or RowIndex >= bm.Count Then 'invalid row index
             Return Nothing
         End If
         '

@@ -43,9 +43,9 @@ Partial Public Class MyDataGrid
                         If nTextsIndex >= nTexts Then
                             Exit For
                         Else
-                            ' Blank lines are written as empty names, including the extra entry
-                            ' after a trailing line break.
-                            nextRow("Name") = ClipText(nTextsIndex)
+                            ' A blank line, such as the extra entry after a trailing line break,
+                            ' leaves that row's name as it was.
+                            If ClipText(nTextsIndex) <> "" Then nextRow("Name") = ClipText(nTextsIndex)
                             nTextsIndex += 1
                         End If
                     Next
@@ -104,7 +104,7 @@ Partial Public Class MyTabControl
         ' cursor, so it does not swap straight back. Example: hovered X=200, width 100, dragged
         ' width 60: moving right swaps past 240, moving left swaps below 260.
         If hoverTabRect.Width < dragTabRect.Width Then
-            Dim pointT = tbCntrl.PointToScreen(tbCntrl.Location)
+            Dim pointT = tbCntrl.PointToScreen(Point.Empty)
             If currTabIndex < hoverTabIndex Then
                 If e.X - pointT.X > (dragTabRect.X + dragTabRect.Width - hoverTabRect.Width) Then
                     swapTabPages(tbCntrl, tb2drag, hoverTabPage)
@@ -127,8 +127,10 @@ Partial Public Class MyTabControl
         Dim hoverTabIndex As Integer = getHoverTabIndex(tbCntrl)
         If hoverTabIndex >= 0 Then
             ' Tag remembers the tab under the press for MouseMove. A press away from the tabs
-            ' leaves the earlier value in place.
+            ' clears it, so no drag starts.
             tbCntrl.Tag = tbCntrl.TabPages(hoverTabIndex)
+        Else
+            tbCntrl.Tag = Nothing
         End If
     End Sub
     Private Sub MyTabControl_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove

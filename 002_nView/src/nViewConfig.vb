@@ -150,8 +150,8 @@ Public Class nViewConfig
             ' save font and color scheme...
             ' --------------------------------------
             szSec = "GridFont"
-            SaveSetting(szApp, szSec, "FontFamily", LastFont.FontFamily.ToString)
-            SaveSetting(szApp, szSec, "FontSize", LastFont.Size.ToString)
+            SaveSetting(szApp, szSec, "FontFamily", LastFont.FontFamily.Name)
+            SaveSetting(szApp, szSec, "FontSize", Str(LastFont.Size))
             SaveSetting(szApp, szSec, "FontStyle", Str(LastFont.Style))
             SaveSetting(szApp, szSec, "ColorsEnum", CStr(Val(.nCurrentTheme)))
 

@@ -51,6 +51,20 @@ Public Class nViewTests
         Return t
     End Function
 
+    ' Answers each modal dialog that shows until disposed, in turn with results (the last one
+    ' repeats); its Tag counts them.
+    Private Shared Function AnswerEach(ParamArray results() As DialogResult) As Timer
+        Dim t As New Timer With {.Interval = 50, .Tag = 0}
+        AddHandler t.Tick, Sub()
+                               Dim d As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.IsHandleCreated)
+                               If d Is Nothing Then Return
+                               d.DialogResult = results(Math.Min(CInt(t.Tag), results.Length - 1))
+                               t.Tag = CInt(t.Tag) + 1
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
     Private Shared Sub SetView(ByVal f As nView.Form1, ByVal bBasic As Boolean, Optional ByVal nTab As Integer = 1)
         If f.bView10Test <> bBasic Then f.MenuView10Test.PerformClick()
         f.TabControl1.SelectedIndex = nTab
@@ -112,6 +126,62 @@ Public Class nViewTests
     End Sub
 
     <Fact>
+    Public Sub SavePromptAsksForAFileOnceAndItsCancelKeepsTheData()
+        RunApp(Sub(f)
+                   SetView(f, False)
+                   Row(f, "long")("Description") = "changed"
+                   f.SetModified(True)
+                   ' Yes to the save prompt, then Cancel in the Save As dialog: New stops there.
+                   Using box As Timer = AnswerEach(DialogResult.Yes, DialogResult.Cancel)
+                       f.MenuNew.PerformClick()
+                       Assert.Equal(2, CInt(box.Tag))
+                   End Using
+                   Assert.Equal("changed", Row(f, "long")("Description"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenOfMissingOrUnreadableFileKeepsTheCurrentFile()
+        Dim fileName As String = TempFile(".nvw"), missing As String = TempFile(".nvw")
+        Dim bad As String = TempFile(".nvw", "not xml")
+        RunApp(Sub(f)
+                   f.SaveXML(fileName)
+                   f.fileOpenMe(fileName, False)
+                   ' A missing file leaves the current one to save to; an unreadable one shows an error.
+                   Answer(DialogResult.OK)
+                   f.fileOpenMe(missing, False)
+                   f.MenuSave.PerformClick()
+                   Assert.False(IO.File.Exists(missing))
+                   Dim box As Timer = Answer(DialogResult.OK)
+                   f.fileOpenMe(bad, False)
+                   Assert.Equal("File Open Error", box.Tag)
+                   Assert.NotEqual("Loading...", f.sbpCount.Text)
+               End Sub)
+        IO.File.Delete(fileName)
+        IO.File.Delete(bad)
+    End Sub
+
+    <Fact>
+    Public Sub ExitSavesTheConfigurationWithTheFontName()
+        Dim szFamily As String = Nothing
+        RunApp(Sub(f)
+                   szFamily = f.DataGrid1.Font.Name
+                   f.dlgFont.Font = f.DataGrid1.Font
+                   Answer(DialogResult.OK)
+                   f.MenuEditFont.PerformClick()
+                   SetView(f, True)
+                   nView.My.Settings.View10Test = False
+                   ' Basic View's padding rows mark the data modified: one save prompt, answered No.
+                   Using box As Timer = AnswerEach(DialogResult.No)
+                       f.MenuExit.PerformClick()
+                       Assert.Equal(1, CInt(box.Tag))
+                   End Using
+               End Sub)
+        Assert.True(nView.My.Settings.View10Test)
+        Assert.Equal(szFamily, GetSetting("nView", "GridFont", "FontFamily"))
+    End Sub
+
+    <Fact>
     Public Sub OpenOfMMSdataImportsVariablesAsSystems()
         Dim fileName As String = TempFile(".xml",
             "<MMSdata xmlns=""http://www.plantdata.example/MMSdata.xsd"">" +
@@ -161,6 +231,10 @@ Public Class nViewTests
     Public Sub FilterByNameAndThemes()
         RunApp(Sub(f)
                    SetView(f, False)
+                   ' Cancel in the prompt leaves every row shown.
+                   Answer(DialogResult.Cancel)
+                   f.MenuFilterNameLike.PerformClick()
+                   Assert.Equal(15, f.DataView1.Count)
                    Answer(DialogResult.OK, "q*")
                    f.MenuFilterNameLike.PerformClick()
                    Assert.Equal(5, f.DataView1.Count)
@@ -170,6 +244,43 @@ Public Class nViewTests
                    Assert.Equal(Color.MistyRose, f.DataGrid1.BackColor)
                    f.MenuDefault.PerformClick()
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BasicViewOfManyUntaggedRowsTagsAsManyAsItsSlots()
+        RunApp(Sub(f)
+                   SetView(f, False)
+                   ' 40 more rows with no Basic View slot (idTenTest -1) than its 36 slots: no warning.
+                   For i As Integer = 1 To 40
+                       Dim r As DataRow = f.nViewData.vTable1.NewRow()
+                       r("System") = "Model"
+                       f.nViewData.vTable1.Rows.Add(r)
+                   Next
+                   Using box As Timer = AnswerEach(DialogResult.OK)
+                       SetView(f, True)
+                       Assert.Equal(0, CInt(box.Tag))
+                   End Using
+                   Assert.Equal(36, f.DataView1.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DragOfANarrowTabSwapsPastTheWiderTab()
+        ' The tab control stands 200 px right of its form's edge; DragOver reads the cursor, which
+        ' is put just past the point where the narrow tab would land under it.
+        Using frm As New Form With {.Width = 600}
+            Dim tc As New nView.MyTabControl With {.Left = 200, .Width = 380}
+            tc.TabPages.Add("A")
+            tc.TabPages.Add("A much wider tab")
+            frm.Controls.Add(tc)
+            frm.Show()
+            Application.DoEvents()
+            Dim r As Rectangle = tc.GetTabRect(1)
+            Cursor.Position = tc.PointToScreen(New Point(r.Right - 3, r.Top + 3))
+            Dim e As New DragEventArgs(New DataObject(tc.TabPages(0)), 0, Cursor.Position.X, Cursor.Position.Y, DragDropEffects.All, DragDropEffects.None)
+            GetType(Control).GetMethod("OnDragOver", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tc, {e})
+            Assert.Equal("A much wider tab", tc.TabPages(0).Text)
+        End Using
     End Sub
 
     <Fact>
