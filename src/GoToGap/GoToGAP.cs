@@ -62,7 +62,7 @@ namespace GoToGap
                 }
                 else { return false; }
 
-                    _gapProcess.StartInfo.FileName = gapDir;
+                _gapProcess.StartInfo.FileName = gapDir;
 
                 // Quoted so a project path containing spaces reaches the tool as one argument.
                 _gapProcess.StartInfo.Arguments = "\"" + gapName + "\"";
@@ -97,11 +97,11 @@ namespace GoToGap
         public static bool CreateApiLink(string gapName)
         {
             _gapName = gapName;
-            Process[] gapProcesses, diagProcesses;
+            Process[] gapProcesses, gap4Processes;
             try
             {
                 gapProcesses = Process.GetProcessesByName("GAP");
-                diagProcesses = Process.GetProcessesByName("GAP4");
+                gap4Processes = Process.GetProcessesByName("GAP4");
             }
             catch (Exception)
             {
@@ -109,7 +109,7 @@ namespace GoToGap
                 return false;
             }
 
-            if (gapProcesses.Length == 0 && diagProcesses.Length == 0)
+            if (gapProcesses.Length == 0 && gap4Processes.Length == 0)
             {
                 if (!OpenGap(gapName))
                 {
@@ -133,7 +133,7 @@ namespace GoToGap
                         return true;
                     }
                 }
-                foreach (var process in diagProcesses)
+                foreach (var process in gap4Processes)
                 {
                     _uri = API.Uri(process.Id);
                     _api = CreateApiClient(_uri, 2048L);
