@@ -54,7 +54,7 @@ namespace GAPAPI
     }
 
     /// <summary>
-    /// Outcome of an automation call; callers compare ResultCode with ResultCode.Success.
+    /// Outcome of an automation call; callers compare ResultCode with ResultCode.SUCCESS.
     /// </summary>
     public struct Result
     {
