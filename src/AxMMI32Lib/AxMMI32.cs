@@ -80,8 +80,7 @@ namespace AxMMI32Lib
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CommitList", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool returnValue = ((bool)(this.ocx.CommitList()));
-			return returnValue;
+			return this.ocx.CommitList();
 		}
 		
 		public virtual bool DeleteList()
@@ -90,8 +89,7 @@ namespace AxMMI32Lib
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("DeleteList", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool returnValue = ((bool)(this.ocx.DeleteList()));
-			return returnValue;
+			return this.ocx.DeleteList();
 		}
 		
 		public virtual object Value(short nIndex)
@@ -100,8 +98,7 @@ namespace AxMMI32Lib
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Value", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			object returnValue = ((object)(this.ocx.Value(nIndex)));
-			return returnValue;
+			return this.ocx.Value(nIndex);
 		}
 		
 		public virtual bool SetValue(string szVarName, object vVal)
@@ -110,8 +107,7 @@ namespace AxMMI32Lib
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SetValue", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool returnValue = ((bool)(this.ocx.SetValue(szVarName, vVal)));
-			return returnValue;
+			return this.ocx.SetValue(szVarName, vVal);
 		}
 		
 		public virtual bool RegisterScreen(short nType, short nPersonality, short nDDN)
@@ -120,8 +116,7 @@ namespace AxMMI32Lib
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("RegisterScreen", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool returnValue = ((bool)(this.ocx.RegisterScreen(nType, nPersonality, nDDN)));
-			return returnValue;
+			return this.ocx.RegisterScreen(nType, nPersonality, nDDN);
 		}
 		
 		public virtual bool UnRegisterScreen()
@@ -130,8 +125,7 @@ namespace AxMMI32Lib
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("UnRegisterScreen", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool returnValue = ((bool)(this.ocx.UnRegisterScreen()));
-			return returnValue;
+			return this.ocx.UnRegisterScreen();
 		}
 		
 		public virtual short AddListVar(string szVarName)
@@ -140,8 +134,7 @@ namespace AxMMI32Lib
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("AddListVar", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			short returnValue = ((short)(this.ocx.AddListVar(szVarName)));
-			return returnValue;
+			return this.ocx.AddListVar(szVarName);
 		}
 		
 		public virtual int GetVarIndexByName(string szVarName)
@@ -150,8 +143,7 @@ namespace AxMMI32Lib
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetVarIndexByName", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			int returnValue = ((int)(this.ocx.GetVarIndexByName(szVarName)));
-			return returnValue;
+			return this.ocx.GetVarIndexByName(szVarName);
 		}
 		
 		protected override void CreateSink()
