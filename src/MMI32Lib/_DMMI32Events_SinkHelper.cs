@@ -65,35 +65,35 @@ namespace MMI32Lib
         }
  
         /// <summary>Invoking the event</summary>
-		public void NewListData (double a)
+		public void NewListData (double dModelTime)
 		{
 			// The null check makes an event with no handler a silent no-op, so the source can
 			// raise every event on the interface whether or not managed code subscribed to it.
 			if (m_NewListDataDelegate != null)
-				m_NewListDataDelegate(a);
+				m_NewListDataDelegate(dModelTime);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void KeyboardKeyPress (short a, short b)
+		public void KeyboardKeyPress (short nSource, short nKeyCode)
 		{
 			// Each delegate field holds at most one handler, possibly a combined multicast one,
 			// and is called on the thread the source uses to raise the event.
 			if (m_KeyboardKeyPressDelegate != null)
-				m_KeyboardKeyPressDelegate(a, b);
+				m_KeyboardKeyPressDelegate(nSource, nKeyCode);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void Terminate (short a)
+		public void Terminate (short nReason)
 		{
 			if (m_TerminateDelegate != null)
-				m_TerminateDelegate(a);
+				m_TerminateDelegate(nReason);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void SMasterConnect (int a)
+		public void SMasterConnect (int DatabaseID)
 		{
 			if (m_SMasterConnectDelegate != null)
-				m_SMasterConnectDelegate(a);
+				m_SMasterConnectDelegate(DatabaseID);
 		}
 
         /// <summary>Invoking the event</summary>
@@ -105,72 +105,72 @@ namespace MMI32Lib
 		}
 
         /// <summary>Invoking the event</summary>
-		public void TimeChange (double a)
+		public void TimeChange (double dTime)
 		{
 			if (m_TimeChangeDelegate != null)
-				m_TimeChangeDelegate(a);
+				m_TimeChangeDelegate(dTime);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void SMasterInfo (short a)
+		public void SMasterInfo (short nInfoType)
 		{
 			if (m_SMasterInfoDelegate != null)
-				m_SMasterInfoDelegate(a);
+				m_SMasterInfoDelegate(nInfoType);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void NewTrendHistory (int a, double b, double c, int d, int e, ref float f)
+		public void NewTrendHistory (int nTrendId, double dStartTime, double dEndTime, int nFrequency, int nElements, ref float fValArray)
 		{
-			// The ref parameter is passed straight through, so a value the handler writes to f
+			// The ref parameter is passed straight through, so a value the handler writes to fValArray
 			// reaches the caller of this method; handlers must leave it meaningful.
 			if (m_NewTrendHistoryDelegate != null)
-				m_NewTrendHistoryDelegate(a, b, c, d, e, ref f);
+				m_NewTrendHistoryDelegate(nTrendId, dStartTime, dEndTime, nFrequency, nElements, ref fValArray);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void NewTrendData (int a, ref float b, ref double c)
+		public void NewTrendData (int nTrendId, ref float fVal, ref double dTime)
 		{
-			// Both ref parameters are forwarded unchanged, so whatever the handler writes to b and
-			// c is what the caller sees after the call returns.
+			// Both ref parameters are forwarded unchanged, so whatever the handler writes to fVal and
+			// dTime is what the caller sees after the call returns.
 			if (m_NewTrendDataDelegate != null)
-				m_NewTrendDataDelegate(a, ref b, ref c);
+				m_NewTrendDataDelegate(nTrendId, ref fVal, ref dTime);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void AddAlarmPoints (int a, int b)
+		public void AddAlarmPoints (int nNumPoints, int nStartIndex)
 		{
 			if (m_AddAlarmPointsDelegate != null)
-				m_AddAlarmPointsDelegate(a, b);
+				m_AddAlarmPointsDelegate(nNumPoints, nStartIndex);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void AlarmData (int a)
+		public void AlarmData (int nNumPoints)
 		{
 			if (m_AlarmDataDelegate != null)
-				m_AlarmDataDelegate(a);
+				m_AlarmDataDelegate(nNumPoints);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void DelAlarmPoints (int a)
+		public void DelAlarmPoints (int nNumPoints)
 		{
 			if (m_DelAlarmPointsDelegate != null)
-				m_DelAlarmPointsDelegate(a);
+				m_DelAlarmPointsDelegate(nNumPoints);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void NewAlarmList (int a)
+		public void NewAlarmList (int nNumPoints)
 		{
 			if (m_NewAlarmListDelegate != null)
-				m_NewAlarmListDelegate(a);
+				m_NewAlarmListDelegate(nNumPoints);
 		}
 
         /// <summary>Invoking the event</summary>
-		public void ScreenMessage (int a, int b, int c, double d, string e, string f, int g, int h, int i, int j)
+		public void ScreenMessage (int nMsgKey, int nParam1, int nParam2, double dParam1, string szParam1, string szParam2, int nDDN, int nScreenType, int nPersonality, int nVertID)
 		{
 			// The two strings and eight numbers go to the handler in the order received, so a
 			// handler must match this exact parameter list.
 			if (m_ScreenMessageDelegate != null)
-				m_ScreenMessageDelegate(a, b, c, d, e, f, g, h, i, j);
+				m_ScreenMessageDelegate(nMsgKey, nParam1, nParam2, dParam1, szParam1, szParam2, nDDN, nScreenType, nPersonality, nVertID);
 		}
 	}
 }
