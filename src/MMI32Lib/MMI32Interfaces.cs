@@ -12,7 +12,7 @@ namespace MMI32Lib
     [ComImportAttribute()]
     [GuidAttribute("3545EAE6-AEB4-11D1-8826-0020AF715404")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibTypeAttribute(((short)(4112)))]
+    [TypeLibTypeAttribute(4112)]
     public interface _DMMI32
     {
         
@@ -330,7 +330,7 @@ namespace MMI32Lib
     [ComImportAttribute()]
     [GuidAttribute("3545EAE7-AEB4-11D1-8826-0020AF715404")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibTypeAttribute(((short)(4096)))]
+    [TypeLibTypeAttribute(4096)]
     public interface _DMMI32Events
     {
         
