@@ -159,7 +159,7 @@ Module MMI32OCX_Module
 			hrs = hrs - 24
 			' t is ByRef, so whole days are also taken off the caller's variable; for example t =
 			' 90061 leaves the caller holding 3661 and returns "01:01:01".
-			t = t - CDbl(86400#)
+			t = t - 86400#
 		Loop 
         mins = CLng(t - (hrs * 3600)) \ 60
         sec = CInt(t - (hrs * 3600) - (mins * 60))
