@@ -163,9 +163,8 @@ namespace GAPAPI
 		StringResult GetProjectTitle();
 
 		/// <summary>
-		/// The parameter is named sizeName, yet the value is used as the project title. The name of
-		/// a parameter is not part of the call on the wire, so renaming it does not affect existing
-		/// clients.
+		/// The parameter is named sizeName, yet the value is used as the project title. A parameter's
+		/// name is part of the message on the wire, so it stays as the service has it.
 		/// </summary>
 		[OperationContract()]
 		Result SetProjectTitle( string sizeName );
