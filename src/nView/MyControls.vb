@@ -71,8 +71,7 @@ Partial Public Class MyTabControl
     End Sub
 
     ''' <summary>
-    ''' Swaps the dragged tab with the tab under the cursor as it moves. Here hoverTabRect holds the
-    ''' dragged tab's rectangle and dragTabRect the hovered tab's.
+    ''' Swaps the dragged tab with the tab under the cursor as it moves.
     ''' </summary>
     Private Sub MyTabControl_DragOver(ByVal sender As Object, _
              ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragOver
@@ -97,21 +96,21 @@ Partial Public Class MyTabControl
         ' Tabs are matched by caption, so two tabs with the same text never swap.
         If tb2drag.Text = hoverTabPage.Text Then Return
 
-        Dim hoverTabRect = tbCntrl.GetTabRect(currTabIndex)
-        Dim dragTabRect = tbCntrl.GetTabRect(hoverTabIndex)
+        Dim dragTabRect = tbCntrl.GetTabRect(currTabIndex)
+        Dim hoverTabRect = tbCntrl.GetTabRect(hoverTabIndex)
 
         ' When the hovered tab is wider, the swap waits until the dragged tab would land under the
         ' cursor, so it does not swap straight back. Example: hovered X=200, width 100, dragged
         ' width 60: moving right swaps past 240, moving left swaps below 260.
-        If hoverTabRect.Width < dragTabRect.Width Then
+        If dragTabRect.Width < hoverTabRect.Width Then
             Dim pointT = tbCntrl.PointToScreen(Point.Empty)
             If currTabIndex < hoverTabIndex Then
-                If e.X - pointT.X > (dragTabRect.X + dragTabRect.Width - hoverTabRect.Width) Then
+                If e.X - pointT.X > (hoverTabRect.X + hoverTabRect.Width - dragTabRect.Width) Then
                     swapTabPages(tbCntrl, tb2drag, hoverTabPage)
                 End If
                 ' swap
             ElseIf currTabIndex > hoverTabIndex Then
-                If e.X - pointT.X < (dragTabRect.X + hoverTabRect.Width) Then
+                If e.X - pointT.X < (hoverTabRect.X + dragTabRect.Width) Then
                     swapTabPages(tbCntrl, tb2drag, hoverTabPage)
                 End If
                 ' swap
