@@ -438,13 +438,13 @@ ErrorSave:
         Me.n10TestSet0.Left = Me.n10TestBtn0.Left - Me.n10TestSet0.Width - 2
         For TabIdx = 1 To 35
             Try
-                Dim n10Btn As TextBox = Panel10Test.Controls.Item("n10TestSet" & TabIdx)
+                Dim n10Set As TextBox = Panel10Test.Controls.Item("n10TestSet" & TabIdx)
                 Dim nPrev As TextBox = Panel10Test.Controls.Item("n10TestSet" & TabIdx - 1)
-                If (Not (n10Btn Is Nothing)) AndAlso (Not (nPrev Is Nothing)) Then
-                    n10Btn.TabIndex = nPrev.TabIndex + 3
+                If (Not (n10Set Is Nothing)) AndAlso (Not (nPrev Is Nothing)) Then
+                    n10Set.TabIndex = nPrev.TabIndex + 3
                     ' Set boxes chain their own tops from n10TestSet0 rather than using testY.
-                    n10Btn.Top = nPrev.Top + nPrev.Height + 6
-                    n10Btn.Left = nPrev.Left
+                    n10Set.Top = nPrev.Top + nPrev.Height + 6
+                    n10Set.Left = nPrev.Left
                 End If
             Catch ex As Exception
                 MessageBox.Show("Error setting tab controls: " + ex.Message)
