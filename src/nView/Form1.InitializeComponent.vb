@@ -2705,7 +2705,7 @@ Partial Public Class Form1
         Me.n10TestName9.Location = New System.Drawing.Point(1, 309)
         Me.n10TestName9.Name = "n10TestName9"
         Me.n10TestName9.Size = New System.Drawing.Size(128, 20)
-        Me.n10TestName9.TabIndex = nTenTestMax
+        Me.n10TestName9.TabIndex = 36
         Me.n10TestName9.Tag = "9"
         '
         'n10TestBtn9
@@ -2778,7 +2778,7 @@ Partial Public Class Form1
         Me.n10TestSet7.Location = New System.Drawing.Point(104, 257)
         Me.n10TestSet7.Name = "n10TestSet7"
         Me.n10TestSet7.Size = New System.Drawing.Size(109, 20)
-        Me.n10TestSet7.TabIndex = nMaxColumns
+        Me.n10TestSet7.TabIndex = 30
         Me.n10TestSet7.Tag = "7"
         '
         'n10TestValue7
