@@ -586,7 +586,7 @@ Err_Handler:
                 ' or "(nul)". It keeps the raw value, before scale and offset.
                 szInitVal = CStr(nViewData.vTable1.Rows(i)("InitalValue"))
                 szInitVal = szInitVal.Trim
-                If szInitVal = "" Or szInitVal = "(nul)" Then
+                If szInitVal = "" Or szInitVal = szcEmptyVal Then
                     nViewData.vTable1.Rows(i)("InitalValue") = aValue
                 End If
                 nViewData.vTable1.Rows(i)("LastValue") = szNewVal
@@ -751,10 +751,10 @@ Done:
     Public Sub PauseUpdates(Optional ByVal bPause As Boolean = True)
         flgPauseUpdates = bPause
         If flgPauseUpdates Then
-            sbpCount.Text = "(Paused)"
+            sbpCount.Text = szcPaused
         Else
             ' Cleared only if it still shows "(Paused)", so other status messages remain.
-            If sbpCount.Text = "(Paused)" Then sbpCount.Text = ""
+            If sbpCount.Text = szcPaused Then sbpCount.Text = ""
         End If
 
         MenusmPause.Checked = bPause

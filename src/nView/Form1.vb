@@ -26,7 +26,7 @@ Partial Public Class Form1
     Friend bView10TestDescr As Boolean = False
     Friend bAutoFormat As Boolean = True
     Friend bUpdateInProgress As Boolean = False
-    Public szCurSys As String = "Default"
+    Public szCurSys As String = szcDefSys
 
     ''' <summary>
     ''' Starts at zero.
@@ -69,7 +69,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' 31 entries, indices 0 to 30. nNumCols counts how many are in use.
     ''' </summary>
-    Friend aColumns(30) As nvColumns
+    Friend aColumns(nMaxColumns) As nvColumns
 
     ''' <summary>
     ''' A VB array declared with an upper bound of 36 holds 37 elements, indices 0 to 36.

@@ -104,7 +104,7 @@ Public Class nViewConfig
             szSec = "ColumnWidths"
             ' Reads 31 widths, so aColumns must hold at least 31 entries. Column 0 defaults to 100
             ' and the others to 75.
-            For i = 0 To 30
+            For i = 0 To Form1.nMaxColumns
                 szKey = "Column" & Trim(Str(i))
                 szLocalVal = szDefWidth
                 If i < 1 Then szLocalVal = "100"
