@@ -519,13 +519,11 @@ Err_Handler:
     '
     Private Function GetHitTestRow() As DataRow
         Dim hti As DataGrid.HitTestInfo
-        Dim dr As DataRow
         hti = DataGrid1.HitTest(LastX, LastY)
         If hti.Row < 0 Then            'invalid row index
             Return Nothing
         End If
-        dr = GetRowFromIndex(hti.Row)
-        Return dr
+        Return GetRowFromIndex(hti.Row)
     End Function
 
     ''' <summary>

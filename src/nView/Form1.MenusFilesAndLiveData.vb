@@ -866,7 +866,6 @@ ErrExit:        ' this case indicates of selected line is not valid.
     End Sub                   ' RegisterScreen()
 
     Public Function GetNextSetWndNum() As Integer
-        Dim res As Integer
         Dim ix As Integer
         Dim Min As Integer
         Dim Max As Integer
@@ -889,8 +888,7 @@ ErrExit:        ' this case indicates of selected line is not valid.
             End If
         Next
 
-        res = n
-        Return res
+        Return n
 
     End Function
 
