@@ -71,7 +71,7 @@ Partial Public Class Form1
         n10TestDragEnter(sender, e)
     End Sub
 
-    Private Sub n10TestSet12_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles n10TestSet13.DragEnter, n10TestSet14.DragEnter, n10TestSet15.DragEnter, n10TestSet16.DragEnter, n10TestSet17.DragEnter, n10TestSet18.DragEnter, n10TestSet19.DragEnter, n10TestSet20.DragEnter, n10TestSet21.DragEnter, n10TestSet22.DragEnter, n10TestSet23.DragEnter, n10TestSet24.DragEnter, n10TestSet25.DragEnter, n10TestSet26.DragEnter, n10TestSet27.DragEnter, n10TestSet28.DragEnter, n10TestSet29.DragEnter, n10TestSet30.DragEnter, n10TestSet31.DragEnter, n10TestSet32.DragEnter, n10TestSet33.DragEnter, n10TestSet34.DragEnter, n10TestSet35.DragEnter, n10TestSet12.DragEnter
+    Private Sub n10TestSetX_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles n10TestSet13.DragEnter, n10TestSet14.DragEnter, n10TestSet15.DragEnter, n10TestSet16.DragEnter, n10TestSet17.DragEnter, n10TestSet18.DragEnter, n10TestSet19.DragEnter, n10TestSet20.DragEnter, n10TestSet21.DragEnter, n10TestSet22.DragEnter, n10TestSet23.DragEnter, n10TestSet24.DragEnter, n10TestSet25.DragEnter, n10TestSet26.DragEnter, n10TestSet27.DragEnter, n10TestSet28.DragEnter, n10TestSet29.DragEnter, n10TestSet30.DragEnter, n10TestSet31.DragEnter, n10TestSet32.DragEnter, n10TestSet33.DragEnter, n10TestSet34.DragEnter, n10TestSet35.DragEnter, n10TestSet12.DragEnter
         n10TestDragEnter(sender, e)
     End Sub
 
@@ -123,7 +123,7 @@ Partial Public Class Form1
         n10TestDragDrop(sender, e)
     End Sub
 
-    Private Sub n10TestName12_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles n10TestName13.DragDrop, n10TestName14.DragDrop, n10TestName15.DragDrop, n10TestName16.DragDrop, n10TestName17.DragDrop, n10TestName18.DragDrop, n10TestName19.DragDrop, n10TestName20.DragDrop, n10TestName21.DragDrop, n10TestName22.DragDrop, n10TestName23.DragDrop, n10TestName24.DragDrop, n10TestName25.DragDrop, n10TestName26.DragDrop, n10TestName27.DragDrop, n10TestName28.DragDrop, n10TestName29.DragDrop, n10TestName30.DragDrop, n10TestName31.DragDrop, n10TestName32.DragDrop, n10TestName33.DragDrop, n10TestName34.DragDrop, n10TestName35.DragDrop, n10TestName12.DragDrop
+    Private Sub n10TestNameX_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles n10TestName13.DragDrop, n10TestName14.DragDrop, n10TestName15.DragDrop, n10TestName16.DragDrop, n10TestName17.DragDrop, n10TestName18.DragDrop, n10TestName19.DragDrop, n10TestName20.DragDrop, n10TestName21.DragDrop, n10TestName22.DragDrop, n10TestName23.DragDrop, n10TestName24.DragDrop, n10TestName25.DragDrop, n10TestName26.DragDrop, n10TestName27.DragDrop, n10TestName28.DragDrop, n10TestName29.DragDrop, n10TestName30.DragDrop, n10TestName31.DragDrop, n10TestName32.DragDrop, n10TestName33.DragDrop, n10TestName34.DragDrop, n10TestName35.DragDrop, n10TestName12.DragDrop
         n10TestDragDrop(sender, e)
     End Sub
 
@@ -175,7 +175,7 @@ Partial Public Class Form1
         n10TestDragDrop(sender, e)
     End Sub
 
-    Private Sub n10Testset12_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles n10TestSet13.DragDrop, n10TestSet14.DragDrop, n10TestSet15.DragDrop, n10TestSet16.DragDrop, n10TestSet17.DragDrop, n10TestSet18.DragDrop, n10TestSet19.DragDrop, n10TestSet20.DragDrop, n10TestSet21.DragDrop, n10TestSet22.DragDrop, n10TestSet23.DragDrop, n10TestSet24.DragDrop, n10TestSet25.DragDrop, n10TestSet26.DragDrop, n10TestSet27.DragDrop, n10TestSet28.DragDrop, n10TestSet29.DragDrop, n10TestSet30.DragDrop, n10TestSet31.DragDrop, n10TestSet32.DragDrop, n10TestSet33.DragDrop, n10TestSet34.DragDrop, n10TestSet35.DragDrop, n10TestSet12.DragDrop
+    Private Sub n10TestSetX_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles n10TestSet13.DragDrop, n10TestSet14.DragDrop, n10TestSet15.DragDrop, n10TestSet16.DragDrop, n10TestSet17.DragDrop, n10TestSet18.DragDrop, n10TestSet19.DragDrop, n10TestSet20.DragDrop, n10TestSet21.DragDrop, n10TestSet22.DragDrop, n10TestSet23.DragDrop, n10TestSet24.DragDrop, n10TestSet25.DragDrop, n10TestSet26.DragDrop, n10TestSet27.DragDrop, n10TestSet28.DragDrop, n10TestSet29.DragDrop, n10TestSet30.DragDrop, n10TestSet31.DragDrop, n10TestSet32.DragDrop, n10TestSet33.DragDrop, n10TestSet34.DragDrop, n10TestSet35.DragDrop, n10TestSet12.DragDrop
         n10TestDragDrop(sender, e)
     End Sub
 

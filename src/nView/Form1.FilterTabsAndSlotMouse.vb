@@ -642,7 +642,7 @@ Err_Handler:
     Private Sub n10TestName11_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles n10TestName11.DragEnter
         n10TestDragEnter(CType(sender, Control), e)
     End Sub
-    Private Sub n10TestName12_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles n10TestName12.DragEnter, n10TestName13.DragEnter, n10TestName14.DragEnter, n10TestName15.DragEnter, n10TestName16.DragEnter, n10TestName17.DragEnter, n10TestName18.DragEnter, n10TestName19.DragEnter, n10TestName20.DragEnter, n10TestName21.DragEnter, n10TestName22.DragEnter, n10TestName23.DragEnter, n10TestName24.DragEnter, n10TestName25.DragEnter, n10TestName26.DragEnter, n10TestName27.DragEnter, n10TestName28.DragEnter, n10TestName29.DragEnter, n10TestName30.DragEnter, n10TestName31.DragEnter, n10TestName32.DragEnter, n10TestName33.DragEnter, n10TestName34.DragEnter, n10TestName35.DragEnter
+    Private Sub n10TestNameX_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles n10TestName12.DragEnter, n10TestName13.DragEnter, n10TestName14.DragEnter, n10TestName15.DragEnter, n10TestName16.DragEnter, n10TestName17.DragEnter, n10TestName18.DragEnter, n10TestName19.DragEnter, n10TestName20.DragEnter, n10TestName21.DragEnter, n10TestName22.DragEnter, n10TestName23.DragEnter, n10TestName24.DragEnter, n10TestName25.DragEnter, n10TestName26.DragEnter, n10TestName27.DragEnter, n10TestName28.DragEnter, n10TestName29.DragEnter, n10TestName30.DragEnter, n10TestName31.DragEnter, n10TestName32.DragEnter, n10TestName33.DragEnter, n10TestName34.DragEnter, n10TestName35.DragEnter
         n10TestDragEnter(CType(sender, Control), e)
     End Sub
 
