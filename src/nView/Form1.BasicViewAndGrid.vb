@@ -536,7 +536,7 @@ Err_Handler:
         Dim nVarsCells As Long = 0
         Dim szNewVal As String
         Dim dr As DataRow
-        Dim dRoc As Double, dIndex As Double, dScale As Double, dOffset As Double
+        Dim dRoc As Double, dValue As Double, dScale As Double, dOffset As Double
         Dim i As Integer
         Dim iIndex As Integer
         Dim nTotNumRows As Integer = nViewData.vTable1.Rows.Count
@@ -562,10 +562,10 @@ Err_Handler:
                 If aValue.GetType.IsPrimitive Then
                     ' For example, a raw value of 2.5 with Scale 4 and Offset 1 gives 11. If
                     ' LastValue held "10", the rate of change is 1 per poll, not per unit of time.
-                    dIndex = aValue * dScale + dOffset
+                    dValue = aValue * dScale + dOffset
                     ' Val reads only the leading number of the stored text and gives 0 for empty
                     ' text.
-                    dRoc = dIndex - Val(dr("LastValue"))
+                    dRoc = dValue - Val(dr("LastValue"))
                     ' In this block a format error jumps to BadFormat, which sets the format to
                     ' one space and resumes at the failing statement. On Error GoTo 0 then turns
                     ' the handler off again.
@@ -573,7 +573,7 @@ Err_Handler:
                     If bAutoFormat Then
                         szFormat = CheckFormatAuto(aValue, szFormat)
                     End If
-                    szNewVal = dIndex.ToString(szFormat)
+                    szNewVal = dValue.ToString(szFormat)
                     dr("iRoc") = dRoc.ToString(szFormat)
                     On Error GoTo 0
                 Else
