@@ -1,4 +1,3 @@
-Imports MMI32AxLib.MMI32.SMaster
 Imports System.Math
 Imports System.Windows.Forms.DataGrid
 

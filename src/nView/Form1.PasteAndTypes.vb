@@ -1,5 +1,3 @@
-Imports nView.nViewUserFile
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -4,9 +4,7 @@ Imports VB = Microsoft.VisualBasic
 Imports MMI32axlib
 Imports Microsoft.Win32.Registry
 Imports MMI32DataControl
-Imports nView.clsParseFTP
 Imports System.Data.OleDb
-Imports nView.AppDefaults
 Imports System.Security.Permissions
 Imports System.Security
 Imports System.ComponentModel
