@@ -519,13 +519,11 @@ Err_Handler:
     '
     Private Function GetHitTestRow() As DataRow
         Dim hti As DataGrid.HitTestInfo
-        Dim dr As DataRow
         hti = DataGrid1.HitTest(LastX, LastY)
         If hti.Row < 0 Then            'invalid row index
             Return Nothing
         End If
-        dr = GetRowFromIndex(hti.Row)
-        Return dr
+        Return GetRowFromIndex(hti.Row)
     End Function
 
     ''' <summary>
@@ -538,7 +536,7 @@ Err_Handler:
         Dim nVarsCells As Long = 0
         Dim szNewVal As String
         Dim dr As DataRow
-        Dim dRoc As Double, dIndex As Double, dScale As Double, dOffset As Double
+        Dim dRoc As Double, dValue As Double, dScale As Double, dOffset As Double
         Dim i As Integer
         Dim iIndex As Integer
         Dim nTotNumRows As Integer = nViewData.vTable1.Rows.Count
@@ -564,10 +562,10 @@ Err_Handler:
                 If aValue.GetType.IsPrimitive Then
                     ' For example, a raw value of 2.5 with Scale 4 and Offset 1 gives 11. If
                     ' LastValue held "10", the rate of change is 1 per poll, not per unit of time.
-                    dIndex = aValue * dScale + dOffset
+                    dValue = aValue * dScale + dOffset
                     ' Val reads only the leading number of the stored text and gives 0 for empty
                     ' text.
-                    dRoc = dIndex - Val(dr("LastValue"))
+                    dRoc = dValue - Val(dr("LastValue"))
                     ' In this block a format error jumps to BadFormat, which sets the format to
                     ' one space and resumes at the failing statement. On Error GoTo 0 then turns
                     ' the handler off again.
@@ -575,7 +573,7 @@ Err_Handler:
                     If bAutoFormat Then
                         szFormat = CheckFormatAuto(aValue, szFormat)
                     End If
-                    szNewVal = dIndex.ToString(szFormat)
+                    szNewVal = dValue.ToString(szFormat)
                     dr("iRoc") = dRoc.ToString(szFormat)
                     On Error GoTo 0
                 Else
@@ -586,7 +584,7 @@ Err_Handler:
                 ' or "(nul)". It keeps the raw value, before scale and offset.
                 szInitVal = CStr(nViewData.vTable1.Rows(i)("InitalValue"))
                 szInitVal = szInitVal.Trim
-                If szInitVal = "" Or szInitVal = "(nul)" Then
+                If szInitVal = "" Or szInitVal = szcEmptyVal Then
                     nViewData.vTable1.Rows(i)("InitalValue") = aValue
                 End If
                 nViewData.vTable1.Rows(i)("LastValue") = szNewVal
@@ -751,10 +749,10 @@ Done:
     Public Sub PauseUpdates(Optional ByVal bPause As Boolean = True)
         flgPauseUpdates = bPause
         If flgPauseUpdates Then
-            sbpCount.Text = "(Paused)"
+            sbpCount.Text = szcPaused
         Else
             ' Cleared only if it still shows "(Paused)", so other status messages remain.
-            If sbpCount.Text = "(Paused)" Then sbpCount.Text = ""
+            If sbpCount.Text = szcPaused Then sbpCount.Text = ""
         End If
 
         MenusmPause.Checked = bPause
