@@ -17,15 +17,15 @@ namespace Keystone
                 // The first literal begins with an en dash rather than a hyphen, so a switch
                 // pasted from a document with typographic dashes is still accepted alongside the
                 // plain hyphen form.
-                String board = "–wgcio";
-                String board2 = "-wgcio";
-                if ((board.CompareTo(args[0].ToLower()) == 0) || (board2.CompareTo(args[0].ToLower()) == 0))
+                String wgcio = "–wgcio";
+                String wgcio2 = "-wgcio";
+                if ((wgcio.CompareTo(args[0].ToLower()) == 0) || (wgcio2.CompareTo(args[0].ToLower()) == 0))
                 {
                     // Needs the switch, the symbol location and at least one file; anything
                     // shorter exits with -1 before a form is created.
                     if (args.Length < 3)
                     {
-                        MessageBox.Show(String.Format("Not enough command line parameters"), "IP Configuration Error");
+                        MessageBox.Show("Not enough command line parameters", "IP Configuration Error");
                         return -1;
                     }
 
