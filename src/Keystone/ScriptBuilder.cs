@@ -99,7 +99,7 @@ namespace Keystone {
         public static bool CommonScriptWork(string scriptLocation, string batName, List<TextBox> controlExecutive, List<TextBox> model, string CE1DynamicIo, List<TextBox> CEDynamicIo, bool usingDynamicIo,
             string mdlName, string noModelMsg, string Cntl1, string CE1IP, bool demo) {
 
-            int numDictionary = 2;
+            int nceNumber = 2;
             // Only the script folder's existence is checked here. Paths written later are made
             // relative by removing this prefix, so it has to match how the chosen files were
             // entered.
@@ -118,13 +118,13 @@ namespace Keystone {
                 return false;
             }
 
-            numDictionary = 2;
+            nceNumber = 2;
             foreach (TextBox textBox in controlExecutive) {
                 if (!File.Exists(textBox.Text)) {
-                    MessageBox.Show(string.Format("Invalid Control name for NCE {0}.", numDictionary));
+                    MessageBox.Show(string.Format("Invalid Control name for NCE {0}.", nceNumber));
                     return false;
                 }
-                numDictionary++;
+                nceNumber++;
             }
 
             if (usingDynamicIo) {
@@ -134,13 +134,13 @@ namespace Keystone {
                     MessageBox.Show("Invalid Dynamic IO file name for NCE 1.");
                     return false;
                 }
-                numDictionary = 2;
+                nceNumber = 2;
                 foreach (TextBox textBox in CEDynamicIo) {
                     if (textBox.Text != "" && !File.Exists(textBox.Text)) {
-                        MessageBox.Show(string.Format("Invalid Dynamic IO file name for NCE {0}.", numDictionary));
+                        MessageBox.Show(string.Format("Invalid Dynamic IO file name for NCE {0}.", nceNumber));
                         return false;
                     }
-                    numDictionary++;
+                    nceNumber++;
                 }
             }
 
@@ -371,10 +371,10 @@ namespace Keystone {
             if (specifyIP) {
                 string[] ArrIP = CE1IP.Split(',');
                 if (ArrIP.Length > 0) {
-                    sw.Write(string.Format("%ipconfig% "));
+                    sw.Write("%ipconfig% ");
                     for (int i = 0; i < ArrIP.Length; i++) {
                         if (i > 0) {
-                            sw.Write(string.Format(" "));
+                            sw.Write(" ");
                         }
                         sw.Write(string.Format("add {0} 255.255.0.0", ArrIP[i]));
                     }
@@ -384,7 +384,7 @@ namespace Keystone {
                     ArrIP = textBox.Text.Split(',');
                     if (ArrIP.Length > 0) {
                         for (int i = 0; i < ArrIP.Length; i++) {
-                            sw.Write(string.Format(" "));
+                            sw.Write(" ");
                             sw.Write(string.Format("add {0} 255.255.0.0", ArrIP[i]));
                         }
 
@@ -740,7 +740,7 @@ namespace Keystone {
             // The /d argument is built with a leading space. ' ' is used when there is no file, so
             // the argument list keeps a fixed shape.
             if(usingDynamicIo) {
-                sb.Append(string.Format("' /d\"' + [System.IO.Path]::Combine($NewAppPath, $Spec_DIO1_rel) + '\"'"));
+                sb.Append("' /d\"' + [System.IO.Path]::Combine($NewAppPath, $Spec_DIO1_rel) + '\"'");
             }
             else {
                 sb.Append("''");
@@ -762,10 +762,10 @@ namespace Keystone {
             if (specifyIP) {
                 string[] ArrIP = CE1IP.Split(',');
                 if (ArrIP.Length > 0) {
-                    sw.Write(string.Format("$Process = Start-Process \"$ipconfig\" -PassThru -ArgumentList \""));
+                    sw.Write("$Process = Start-Process \"$ipconfig\" -PassThru -ArgumentList \"");
                     for (int i = 0; i < ArrIP.Length; i++) {
                         if (i > 0) {
-                            sw.Write(string.Format(" "));
+                            sw.Write(" ");
                         }
                         sw.Write(string.Format("add {0} 255.255.0.0", ArrIP[i]));
                     }
@@ -775,7 +775,7 @@ namespace Keystone {
                     ArrIP = textBox.Text.Split(',');
                     if (ArrIP.Length > 0) {
                         for (int i = 0; i < ArrIP.Length; i++) {
-                            sw.Write(string.Format(" "));
+                            sw.Write(" ");
                             sw.Write(string.Format("add {0} 255.255.0.0", ArrIP[i]));
                         }
 
