@@ -20,8 +20,8 @@ namespace Keystone
                                    bool useGroup, bool useUsage, bool successDialogDisplayed,
                                    bool mustMatchDescription, bool mustMatchBlockName, bool mustMatchCategory)
         {
-            SortedDictionary<string, BlockBuilder.gapBlockDescription> temp = new SortedDictionary<string, BlockBuilder.gapBlockDescription>();
-            GoSpreadsheet(DbName, DbLocation, existingSpreadsheet, newSpreadsheetWithPath, useDesc, useUnits, useGroup, useUsage, successDialogDisplayed, mustMatchDescription, mustMatchBlockName, mustMatchCategory, ref temp);
+            SortedDictionary<string, BlockBuilder.gapBlockDescription> gapNameDictionary = new SortedDictionary<string, BlockBuilder.gapBlockDescription>();
+            GoSpreadsheet(DbName, DbLocation, existingSpreadsheet, newSpreadsheetWithPath, useDesc, useUnits, useGroup, useUsage, successDialogDisplayed, mustMatchDescription, mustMatchBlockName, mustMatchCategory, ref gapNameDictionary);
         }
 
         /// <summary>
@@ -282,17 +282,15 @@ namespace Keystone
 
                 while (sr.Peek() >= 0)
                 {
-                    string temp = sr.ReadLine();
+                    string line = sr.ReadLine();
 
                     fieldsList.Clear();
-                    Find_Fields(temp, ',', fieldsList, 0);
+                    Find_Fields(line, ',', fieldsList, 0);
                     // Lines with fewer than ten fields are skipped without error. Index counts
                     // only the accepted lines, so it can differ from the file line number.
                     if (fieldsList.Count >= 10)
                     {
                         i++;
-                        string model_var = string.Format("{0}", fieldsList[2]);
-
                         // Field 5 is expected to be a quoted "Submodel.Block". For "\"S1.B2\"",
                         // dotPos is 3 and len is 7, so the submodel is Substring(1,2) = "S1" and
                         // the block is Substring(4,2) = "B2". The leading and trailing quotes are
@@ -301,15 +299,15 @@ namespace Keystone
                         int len = fieldsList[5].Length;
 
                         //Remove quotes from Submodel and Block.
-                        string submodel = string.Format("{0}", fieldsList[5].Substring(1, dotPos - 1));
-                        string block = string.Format("{0}", fieldsList[5].Substring(dotPos + 1, len - (dotPos + 2)));
+                        string submodel = fieldsList[5].Substring(1, dotPos - 1);
+                        string block = fieldsList[5].Substring(dotPos + 1, len - (dotPos + 2));
 
                         string baseBlockName = string.Format("{0}.{1}", submodel, block);
 
                         // The comment is whatever follows "Submodel.Block" inside field 8, without
                         // field 8's last character, which is its closing quote.
-                        int p = fieldsList[8].IndexOf(baseBlockName) + baseBlockName.Length;
-                        string comment = string.Format("{0}", fieldsList[8].Substring(p, fieldsList[8].Length - p - 1));
+                        int commentStart = fieldsList[8].IndexOf(baseBlockName) + baseBlockName.Length;
+                        string comment = fieldsList[8].Substring(commentStart, fieldsList[8].Length - commentStart - 1);
 
                         //  5"Submodel.Block_name" -7lower or upper rule -8block type -6data type -2Input Variable Name -everything else are can be comments -9always (*annotated) or (*annotated) if there is any text added.   -10 should be blank  
                         //        5.Name                                 7 _u                    8.All possible block types...     
@@ -337,11 +335,11 @@ namespace Keystone
                                 StringBuilder descriptionUnits = new StringBuilder();
 
                                 // This keeps field 8's first word without its opening quote.
-                                // Substring(1, o) ends on the space that follows the word, so that
+                                // Substring(1, firstSpace) ends on the space that follows the word, so that
                                 // space is kept too.
-                                int o = fieldsList[8].IndexOf(" ");
-                                string var = string.Format("{0}", fieldsList[8].Substring(1, o));
-                                descriptionUnits.AppendFormat("{0} ", var);
+                                int firstSpace = fieldsList[8].IndexOf(" ");
+                                string firstWord = fieldsList[8].Substring(1, firstSpace);
+                                descriptionUnits.AppendFormat("{0} ", firstWord);
 
                                 if ((checkBoxDesc) && (notesDesc.Length > 0))
                                 {
