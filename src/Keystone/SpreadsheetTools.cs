@@ -4,7 +4,6 @@ using System.Data.OleDb;
 using System.Text;
 using System.Windows.Forms;
 using System.IO;
-using System.Globalization;
 using System.Collections.Generic;
 using System.Collections;
 using GapApiTools;
@@ -191,10 +190,10 @@ namespace Keystone
             if (dt == null)
                 throw new ArgumentNullException(nameof(dt));
 
-            var fi1 = new FileInfo(fileName);
+            var fileInfo = new FileInfo(fileName);
 
-            if (String.Equals(fi1.Extension, ".gap3", StringComparison.OrdinalIgnoreCase) ||
-               String.Equals(fi1.Extension, ".gap4", StringComparison.OrdinalIgnoreCase))
+            if (String.Equals(fileInfo.Extension, ".gap3", StringComparison.OrdinalIgnoreCase) ||
+               String.Equals(fileInfo.Extension, ".gap4", StringComparison.OrdinalIgnoreCase))
             {
                 return GetDataTableFromGap(fileName, dt);
             }
@@ -289,23 +288,23 @@ namespace Keystone
             {
 
                 String str;
-                var sb = new List<String>();
+                var fields = new List<String>();
                 int wgcioCount = 0;
 
                 while (sr.Peek() >= 0)
                 {
                     currentLine++;
                     str = sr.ReadLine();
-                    string check = String.Format(CultureInfo.InvariantCulture, "\"\"");
-                    sb.Clear();
-                    Find_Fields(str, ',', sb, 0);
+                    string check = "\"\"";
+                    fields.Clear();
+                    Find_Fields(str, ',', fields, 0);
 
-                    if (sb.Count < 10) //blank or invalid line
+                    if (fields.Count < 10) //blank or invalid line
                     {
                         sw.WriteLine(str);
                         continue;
                     }
-                    if (String.Format(CultureInfo.InvariantCulture, "{0}", sb[2]).CompareTo(check) != 0) //has C code in it
+                    if (fields[2].CompareTo(check) != 0) //has C code in it
                     {
                         sw.WriteLine(str);
                         continue;
@@ -314,25 +313,25 @@ namespace Keystone
                     // Field 5 is expected as a quoted "Cat.Block". For example, "ab.cd" gives
                     // Category "ab" and BlockName "cd", with the outer quotes removed by the
                     // offsets.
-                    int dot = sb[5].IndexOf(".", StringComparison.InvariantCultureIgnoreCase);
+                    int dot = fields[5].IndexOf(".", StringComparison.InvariantCultureIgnoreCase);
                     if (dot == -1)
                         throw new Exception("Category.Block not found in item 6 in the line");
 
-                    int le = sb[5].Length;
-                    String Category = String.Format("{0}", sb[5].Substring(1, dot - 1));
-                    String BlockName = String.Format("{0}", sb[5].Substring(dot + 1, le - dot - 2));
+                    int len = fields[5].Length;
+                    String Category = fields[5].Substring(1, dot - 1);
+                    String BlockName = fields[5].Substring(dot + 1, len - dot - 2);
 
                     string indexBlock = string.Format("{0}.{1}", Category, BlockName);
 
                     //capture fields such as 1.THEBLOCK LINEAR_C (what is thesecond item we find)
                     String PostFix = string.Empty;
-                    if (sb[8].IndexOf(indexBlock, StringComparison.InvariantCultureIgnoreCase) > -1)   //if thereis stuff inbetween the block name and the canape settings
+                    if (fields[8].IndexOf(indexBlock, StringComparison.InvariantCultureIgnoreCase) > -1)   //if thereis stuff inbetween the block name and the canape settings
                     {
-                        int stLoc = sb[8].IndexOf(indexBlock, StringComparison.InvariantCultureIgnoreCase) + indexBlock.Length;
+                        int stLoc = fields[8].IndexOf(indexBlock, StringComparison.InvariantCultureIgnoreCase) + indexBlock.Length;
                         // The -1 drops field 8's closing quote from the postfix.
-                        if (sb[8].Length - stLoc - 1 > 0) //make sure we're not silly and have a length smaller than zero
+                        if (fields[8].Length - stLoc - 1 > 0) //make sure we're not silly and have a length smaller than zero
                         {
-                            PostFix = String.Format("{0}", sb[8].Substring(stLoc, sb[8].Length - stLoc - 1));
+                            PostFix = fields[8].Substring(stLoc, fields[8].Length - stLoc - 1);
                         }
                     }
 
@@ -366,13 +365,13 @@ namespace Keystone
                     {
                         StringBuilder output = new StringBuilder();
 
-                        int space = sb[8].IndexOf(" ");
+                        int space = fields[8].IndexOf(" ");
                         if (space > -1)
                         {
                             // The prefix runs from after the opening quote through the first space
                             // and includes that space. With no space in field 8, the rebuilt field
                             // has no opening quote.
-                            string prefix = String.Format("{0}", sb[8].Substring(1, space));
+                            string prefix = fields[8].Substring(1, space);
                             output.AppendFormat("\"{0} ", prefix); //Canape Settings
                         }
 
@@ -406,17 +405,17 @@ namespace Keystone
                         // Inner quotes are doubled for CSV. The closing quote is added only
                         // afterwards, so it is not doubled.
                         output.Replace("\"", "\"\"", 1, output.Length - 1);
-                        output.Append(String.Format("\""));
-                        sb.RemoveAt(8);  //remove Canape Code
-                        sb.Insert(8, output.ToString());
+                        output.Append("\"");
+                        fields.RemoveAt(8);  //remove Canape Code
+                        fields.Insert(8, output.ToString());
                         if (writeUsageInColumn1)
                         {
-                            sb.RemoveAt(0); //remove cat.block
-                            sb.Insert(0, BlockUsage.ToString());  //Use usage in column1 instead of C866, C1750, etc in column one.
+                            fields.RemoveAt(0); //remove cat.block
+                            fields.Insert(0, BlockUsage.ToString());  //Use usage in column1 instead of C866, C1750, etc in column one.
                         }
                         // Every field, including the last, is followed by a comma, so the
                         // rewritten lines end with a trailing comma.
-                        foreach (String s in sb)
+                        foreach (String s in fields)
                         {
                             sw.Write(s);
                             sw.Write(",");
@@ -429,7 +428,7 @@ namespace Keystone
                         sw.WriteLine(str);
                     }
 
-                    sb.Clear();
+                    fields.Clear();
                 }
 
                 sw.Flush();  //finish writing this temp file
