@@ -65,23 +65,23 @@ namespace Keystone
                 do
                 {
                     commaLocation = subString.IndexOf(",");
-                    string temp;
+                    string variableName;
                     if (commaLocation == -1)
                     {
-                        temp = subString;
+                        variableName = subString;
 
                     }
                     else
                     {
-                        temp = subString.Substring(0, commaLocation);
+                        variableName = subString.Substring(0, commaLocation);
                         subString = subString.Substring(commaLocation + 1);
                     }
 
                     // A name repeated across rows or within one list is kept once. For inputs a
                     // repeat is not an error.
-                    if (!inputsList.Contains(temp))
+                    if (!inputsList.Contains(variableName))
                     {
-                        inputsList.Add(temp);
+                        inputsList.Add(variableName);
                     }
                 }
                 while (commaLocation != -1);
@@ -526,69 +526,69 @@ namespace Keystone
 
                 // Loop thru the line containing the header names and change them to the GAP standard names.
 
-                int darnCounter = 0;
+                int headerCounter = 0;
 
-                object[] stringArray = dt.Rows[0].ItemArray;
+                object[] headerList = dt.Rows[0].ItemArray;
 
                 // Renaming is by position. A header tag not in this list keeps its original column
                 // name.
-                for (int i1 = 0; i1 < stringArray.Length; darnCounter++, i1++)
+                for (int i = 0; i < headerList.Length; headerCounter++, i++)
                 {
-                    switch (stringArray[i1].ToString())
+                    switch (headerList[i].ToString())
                     {
                         case "<CONT_ID>":
-                            dt.Columns[darnCounter].ColumnName = "Usage";
+                            dt.Columns[headerCounter].ColumnName = "Usage";
                             break;
                         case "<POINT_TYPE>":
-                            dt.Columns[darnCounter].ColumnName = "GAP Block Type";
+                            dt.Columns[headerCounter].ColumnName = "GAP Block Type";
                             break;
                         case "<PROCESS_VAR>":
-                            dt.Columns[darnCounter].ColumnName = "Model Variable";
+                            dt.Columns[headerCounter].ColumnName = "Model Variable";
                             break;
                         case "<CONTROL_VAR>":
-                            dt.Columns[darnCounter].ColumnName = "WX";
+                            dt.Columns[headerCounter].ColumnName = "WX";
                             break;
                         case "<BITS>":
-                            dt.Columns[darnCounter].ColumnName = "SPARE_1";
+                            dt.Columns[headerCounter].ColumnName = "SPARE_1";
                             break;
                         case "<CONTROL_BLOCK>":
-                            dt.Columns[darnCounter].ColumnName = "GAP Block Name";
+                            dt.Columns[headerCounter].ColumnName = "GAP Block Name";
                             break;
                         case "<LOCATION>":
-                            dt.Columns[darnCounter].ColumnName = "Data Type";
+                            dt.Columns[headerCounter].ColumnName = "Data Type";
                             break;
                         case "<CONV_TYPE>":
-                            dt.Columns[darnCounter].ColumnName = "Rules";
+                            dt.Columns[headerCounter].ColumnName = "Rules";
                             break;
                         case "<DESC>":
-                            dt.Columns[darnCounter].ColumnName = "Description";
+                            dt.Columns[headerCounter].ColumnName = "Description";
                             break;
                         case "<COMMENT>":
-                            dt.Columns[darnCounter].ColumnName = "Comment";
+                            dt.Columns[headerCounter].ColumnName = "Comment";
                             break;
                         case "<K0>":
-                            dt.Columns[darnCounter].ColumnName = "K0";
+                            dt.Columns[headerCounter].ColumnName = "K0";
                             break;
                         case "<K1>":
-                            dt.Columns[darnCounter].ColumnName = "K1";
+                            dt.Columns[headerCounter].ColumnName = "K1";
                             break;
                         case "<K2>":
-                            dt.Columns[darnCounter].ColumnName = "K2";
+                            dt.Columns[headerCounter].ColumnName = "K2";
                             break;
                         case "<A4>":
-                            dt.Columns[darnCounter].ColumnName = "A4";
+                            dt.Columns[headerCounter].ColumnName = "A4";
                             break;
                         case "<A20>":
-                            dt.Columns[darnCounter].ColumnName = "A20";
+                            dt.Columns[headerCounter].ColumnName = "A20";
                             break;
                         case "<C0>":
-                            dt.Columns[darnCounter].ColumnName = "C0";
+                            dt.Columns[headerCounter].ColumnName = "C0";
                             break;
                         case "<C1>":
-                            dt.Columns[darnCounter].ColumnName = "C1";
+                            dt.Columns[headerCounter].ColumnName = "C1";
                             break;
                         case "<C2>":
-                            dt.Columns[darnCounter].ColumnName = "C2";
+                            dt.Columns[headerCounter].ColumnName = "C2";
                             break;
                     }
                 }
