@@ -170,61 +170,61 @@ namespace Keystone
             int xrefoutOffset = 0;
             foreach (String location in tabLocations)
             {
-                List<XGAPBuilder.channelInfo> channelInfo = new List<XGAPBuilder.channelInfo>();
-                List<XGAPBuilder.channelInfo> xGAPchannelInfo = new List<XGAPBuilder.channelInfo>();
+                List<XGAPBuilder.channelInfo> xGapChannelInfo = new List<XGAPBuilder.channelInfo>();
+                List<XGAPBuilder.channelInfo> controlChannelInfo = new List<XGAPBuilder.channelInfo>();
                 
-                int intype_out_index = 0;
-                foreach (BlockBuilder.gapBlockDescription intype in xrefinDescription)
+                int xrefinIndex = 0;
+                foreach (BlockBuilder.gapBlockDescription inDescription in xrefinDescription)
                 {
                     // An input row with control number 0 goes to every control; otherwise it goes
                     // only to the control whose 1-based number matches this folder.
-                    if (!(doesNeedControlNumber) || (tabIndex == (xrefinControlNumber[intype_out_index] - 1)) || xrefinControlNumber[intype_out_index]==0)
+                    if (!(doesNeedControlNumber) || (tabIndex == (xrefinControlNumber[xrefinIndex] - 1)) || xrefinControlNumber[xrefinIndex]==0)
                     {
                         XGAPBuilder.channelInfo ci = new XGAPBuilder.channelInfo();
-                        ci.cat_block = String.Format("MODEL.{0}", xrefinVariable[intype_out_index]);
-                        ci.description = xrefinDescription[intype_out_index];
+                        ci.cat_block = String.Format("MODEL.{0}", xrefinVariable[xrefinIndex]);
+                        ci.description = xrefinDescription[xrefinIndex];
                         ci.isAnalog = true;
                         ci.isInput = true;
-                        ci.xrefIndex = intype_out_index;
+                        ci.xrefIndex = xrefinIndex;
                         ci.useTieback = false;
                         ci.mdlVar = "";
-                        channelInfo.Add(ci);
+                        xGapChannelInfo.Add(ci);
                     }
-                    intype_out_index++;
+                    xrefinIndex++;
                 }
-                int outtype_out_index = 0;
-                foreach (BlockBuilder.gapBlockDescription outtype in xrefoutDescription)
+                int xrefoutIndex = 0;
+                foreach (BlockBuilder.gapBlockDescription outDescription in xrefoutDescription)
                 {
                     // Output rows have no shared case, so a 0 here matches no control.
-                    if (!(doesNeedControlNumber) || (tabIndex == (xrefoutControlNumber[outtype_out_index] - 1)))
+                    if (!(doesNeedControlNumber) || (tabIndex == (xrefoutControlNumber[xrefoutIndex] - 1)))
                     {
                         XGAPBuilder.channelInfo ci = new XGAPBuilder.channelInfo();
-                        ci.cat_block = String.Format("MODEL.{0}", xrefoutVariable[outtype_out_index]);
-                        ci.description = xrefoutDescription[outtype_out_index];
+                        ci.cat_block = String.Format("MODEL.{0}", xrefoutVariable[xrefoutIndex]);
+                        ci.description = xrefoutDescription[xrefoutIndex];
                         ci.isAnalog = true;
                         ci.isInput = false;
-                        ci.xrefIndex = outtype_out_index;
+                        ci.xrefIndex = xrefoutIndex;
                         ci.useTieback = false;
                         ci.mdlVar = "";
-                        channelInfo.Add(ci);
+                        xGapChannelInfo.Add(ci);
                     }
-                    outtype_out_index++;
+                    xrefoutIndex++;
                 }
 
                 // For the first folder the index continues after the XREFOUT rows; later folders
                 // resume from where the previous folder's tab channels ended.
                 if (tabIndex > 0)
-                    outtype_out_index = xrefoutOffset;
+                    xrefoutIndex = xrefoutOffset;
 
-                GetChannelInfoFromTabs(location, ref channelInfo, ref xGAPchannelInfo, ref outtype_out_index, gapDescriptionDictionaryList[tabIndex]);
+                GetChannelInfoFromTabs(location, ref xGapChannelInfo, ref controlChannelInfo, ref xrefoutIndex, gapDescriptionDictionaryList[tabIndex]);
 
-                xrefoutOffset = outtype_out_index;
+                xrefoutOffset = xrefoutIndex;
 
                 // Names are truncated and made unique only in the XGAP list; the control list
                 // keeps the tab names as read.
-                MakeListItemsUnique(ref channelInfo, MaximumFieldLength);
-                cGapOnlyInfoList.Add(channelInfo);
-                cControlInfoList.Add(xGAPchannelInfo);
+                MakeListItemsUnique(ref xGapChannelInfo, MaximumFieldLength);
+                cGapOnlyInfoList.Add(xGapChannelInfo);
+                cControlInfoList.Add(controlChannelInfo);
                 tabIndex++;
             }
 
@@ -265,10 +265,10 @@ namespace Keystone
             List<string> cat_names = new List<string>();
             foreach (channelInfo ci in cInfo)
             {
-                StringBuilder tempbuild = new StringBuilder(ci.cat_block);
-                BlockBuilder.Make_Unique_Cat_Blk(tempbuild, cat_names, maxFieldLength);
-                cat_names.Add(tempbuild.ToString());
-                ci.cat_block = tempbuild.ToString();
+                StringBuilder uniqueName = new StringBuilder(ci.cat_block);
+                BlockBuilder.Make_Unique_Cat_Blk(uniqueName, cat_names, maxFieldLength);
+                cat_names.Add(uniqueName.ToString());
+                ci.cat_block = uniqueName.ToString();
             }
             return 0;
         }
@@ -326,7 +326,7 @@ namespace Keystone
                     // control-number lookup by index in the caller can go out of range.
                     foreach (DataRow line in table.Rows)
                     {
-                        xrefinControlNumber.Add((Int16)Convert.ToInt16(line[3].ToString()));
+                        xrefinControlNumber.Add(Convert.ToInt16(line[3].ToString()));
                         if (xrefinControlNumber.Count == xrefinVariable.Count)
                         {
                             break;
@@ -383,7 +383,7 @@ namespace Keystone
                 {
                     foreach (DataRow line in table.Rows)
                     {
-                        xrefoutControlNumber.Add((Int16)Convert.ToInt16(line[3].ToString()));
+                        xrefoutControlNumber.Add(Convert.ToInt16(line[3].ToString()));
                         if (xrefoutControlNumber.Count == xrefoutVariable.Count)
                             break;
                     }
@@ -438,7 +438,7 @@ namespace Keystone
                 else
                     isAnalog = false;
 
-                StringBuilder tempbuild = new StringBuilder(fields[2]);
+                StringBuilder mdlVar = new StringBuilder(fields[2]);
 
                 bool isAnalogLocal = false;
                 if (isAnalog)
@@ -464,35 +464,35 @@ namespace Keystone
                 StringBuilder cat_desc = new StringBuilder(fields[8]);
                 cat_blk.Replace("\"", "");
                 cat_desc.Replace("\"", "");
-                tempbuild.Replace("\"", "");
+                mdlVar.Replace("\"", "");
 
                 wgcioInfo.cat_block = cat_blk.ToString();
 
-                BlockBuilder.gapBlockDescription tempdesc;
+                BlockBuilder.gapBlockDescription blockDescription;
 
                 try
                 {
-                    tempdesc = new BlockBuilder.gapBlockDescription(descriptionDictionary[wgcioInfo.cat_block]);
-                    tempdesc.description = cat_desc.ToString();
+                    blockDescription = new BlockBuilder.gapBlockDescription(descriptionDictionary[wgcioInfo.cat_block]);
+                    blockDescription.description = cat_desc.ToString();
                 }
                 catch
                 {
-                    tempdesc = new BlockBuilder.gapBlockDescription();
-                    tempdesc.description = cat_desc.ToString();
+                    blockDescription = new BlockBuilder.gapBlockDescription();
+                    blockDescription.description = cat_desc.ToString();
                 }
                 
 
-                wgcioInfo.description = tempdesc;
+                wgcioInfo.description = blockDescription;
                 wgcioInfo.isAnalog = isAnalogLocal;
                 wgcioInfo.isInput = true;
                 wgcioInfo.useTieback = true;
                 wgcioInfo.xrefIndex = xrefoutOffset;
-                wgcioInfo.mdlVar = tempbuild.ToString();
+                wgcioInfo.mdlVar = mdlVar.ToString();
                 controlChannelInfo.Add(wgcioInfo);
-                if (tempbuild.ToString() == "")
+                if (mdlVar.ToString() == "")
                 {
                     cinfo.cat_block = cat_blk.ToString();
-                    cinfo.description = tempdesc;
+                    cinfo.description = blockDescription;
                     cinfo.isAnalog = isAnalogLocal;
                     cinfo.isInput = false;
                     cinfo.useTieback = false;
@@ -530,7 +530,7 @@ namespace Keystone
                 else
                     isAnalog = false;
 
-                StringBuilder tempbuild = new StringBuilder(fields[2]);
+                StringBuilder mdlVar = new StringBuilder(fields[2]);
 
                 bool isAnalogLocal = false;
                 if (isAnalog)
@@ -555,34 +555,33 @@ namespace Keystone
                 StringBuilder cat_desc = new StringBuilder(fields[8]);
                 cat_blk.Replace("\"", "");
                 cat_desc.Replace("\"", "");
-                tempbuild.Replace("\"", "");
+                mdlVar.Replace("\"", "");
 
                 wgcioInfo.cat_block = cat_blk.ToString();
-                wgcioInfo.cat_block = cat_blk.ToString();
 
-                BlockBuilder.gapBlockDescription tempdesc;
+                BlockBuilder.gapBlockDescription blockDescription;
                 try
                 {
-                    tempdesc = new BlockBuilder.gapBlockDescription(descriptionDictionary[wgcioInfo.cat_block]);
-                    tempdesc.description = cat_desc.ToString();
+                    blockDescription = new BlockBuilder.gapBlockDescription(descriptionDictionary[wgcioInfo.cat_block]);
+                    blockDescription.description = cat_desc.ToString();
                 }
                 catch
                 {
-                    tempdesc = new BlockBuilder.gapBlockDescription();
-                    tempdesc.description = cat_desc.ToString();
+                    blockDescription = new BlockBuilder.gapBlockDescription();
+                    blockDescription.description = cat_desc.ToString();
                 }
 
-                wgcioInfo.description = tempdesc;
+                wgcioInfo.description = blockDescription;
                 wgcioInfo.isAnalog = isAnalogLocal;
                 wgcioInfo.isInput = false;
                 wgcioInfo.useTieback = false;
                 wgcioInfo.xrefIndex = xrefoutOffset;
-                wgcioInfo.mdlVar = tempbuild.ToString();
+                wgcioInfo.mdlVar = mdlVar.ToString();
                 controlChannelInfo.Add(wgcioInfo);
-                if (tempbuild.ToString() == "")
+                if (mdlVar.ToString() == "")
                 {
                     cinfo.cat_block = cat_blk.ToString();
-                    cinfo.description = tempdesc;
+                    cinfo.description = blockDescription;
                     cinfo.isAnalog = isAnalogLocal;
                     cinfo.isInput = true;
                     cinfo.useTieback = true;
@@ -633,12 +632,10 @@ namespace Keystone
             {
                 ICatSortedBlk.Add((ICatBlk[ICatEtr.Current]));
             }
-            List<string> OCatStr = new List<string>();
             SortedDictionary<string, int> OCat = new SortedDictionary<string, int>(stringComparer);
             for (int i = 0; i < OCatBlk.Count; ++i)
             {
-                StringBuilder tempbuild = new StringBuilder(OCatBlk[i].cat_block);
-                OCat.Add(String.Format("{0}", tempbuild), i);
+                OCat.Add(String.Format("{0}", OCatBlk[i].cat_block), i);
             }
             SortedDictionary<string, int>.ValueCollection.Enumerator OCatEtr = OCat.Values.GetEnumerator();
             for (int i = 0; OCatEtr.MoveNext(); ++i)
