@@ -398,19 +398,19 @@ namespace Keystone
             }
             // Compiler messages are appended to error.txt in wgc_ioPath. Because of the append,
             // the file collects output from every earlier build.
-            build.WriteLine(String.Format("cl.exe custom.cpp /MTd /W0 /Gm /Zi /Od /D \"WIN32\" /D \"_DEBUG\" /D \"_WINDOWS\" /D \"_AFXDLL\" /FoDebug\\custom.obj /c >>error.txt"));   //requires vcvars32.bat to be called 
-            build.WriteLine(String.Format("link.exe /out:debug\\wgc_io.dll /nologo /debug /subsystem:windows /dll /incremental:no  /machine:I386 debug\\custom.obj"));
+            build.WriteLine("cl.exe custom.cpp /MTd /W0 /Gm /Zi /Od /D \"WIN32\" /D \"_DEBUG\" /D \"_WINDOWS\" /D \"_AFXDLL\" /FoDebug\\custom.obj /c >>error.txt");   //requires vcvars32.bat to be called 
+            build.WriteLine("link.exe /out:debug\\wgc_io.dll /nologo /debug /subsystem:windows /dll /incremental:no  /machine:I386 debug\\custom.obj");
             build.Flush();
             build.Close();
 
-            using (System.Diagnostics.Process b = new System.Diagnostics.Process())
+            using (System.Diagnostics.Process compiler = new System.Diagnostics.Process())
             {
-                b.StartInfo.FileName = String.Format("{0}\\build.bat", wgc_ioPath);
-                b.StartInfo.WorkingDirectory = wgc_ioPath;
+                compiler.StartInfo.FileName = String.Format("{0}\\build.bat", wgc_ioPath);
+                compiler.StartInfo.WorkingDirectory = wgc_ioPath;
 
                 // Blocks the calling thread until the batch finishes, with no timeout.
-                b.Start();
-                b.WaitForExit();
+                compiler.Start();
+                compiler.WaitForExit();
             }
 
 

@@ -414,8 +414,8 @@ namespace Keystone
                     batFile.WriteLine(string.Format(@"call ""{0}vsvars32.bat""", environmentCompilerToolsPath));
                 // Compiler messages are appended to error.txt, so the file grows across builds
                 // until it is deleted.
-                batFile.WriteLine(string.Format(@"cl.exe custom.cpp /MTd /W0 /Gm /Zi /Od /D ""WIN32"" /D ""_DEBUG"" /D ""_WINDOWS"" /D ""_AFXDLL"" /FoDebug\custom.obj /c >>error.txt"));
-                batFile.WriteLine(string.Format(@"link.exe /out:debug\wgc_io.dll /nologo /debug /subsystem:windows /dll /incremental:no  /machine:I386 debug\custom.obj"));
+                batFile.WriteLine(@"cl.exe custom.cpp /MTd /W0 /Gm /Zi /Od /D ""WIN32"" /D ""_DEBUG"" /D ""_WINDOWS"" /D ""_AFXDLL"" /FoDebug\custom.obj /c >>error.txt");
+                batFile.WriteLine(@"link.exe /out:debug\wgc_io.dll /nologo /debug /subsystem:windows /dll /incremental:no  /machine:I386 debug\custom.obj");
                 batFile.Flush();
                 batFile.Close();
             }
