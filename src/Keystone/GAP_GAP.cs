@@ -30,7 +30,6 @@ namespace Keystone
                 // are skipped.
                 Boolean hasKeys = existingKeys.Count > 0;
 
-                int ii = 1;
                 foreach (DataRow dataRow in dtTabInfo.Rows)
                 {
                     System.Text.StringBuilder strBldr = new System.Text.StringBuilder();
@@ -84,12 +83,11 @@ namespace Keystone
                     }
 
                     // Add the entry
-                    DataRow tempRow = exportDataTab.NewRow();
+                    DataRow exportRow = exportDataTab.NewRow();
                     // The row is copied by value so the exported row belongs to exportDataTab, not
                     // to dtTabInfo.
-                    tempRow.ItemArray = dataRow.ItemArray.Clone() as object[];
-                    exportDataTab.Rows.Add(tempRow); // Load data ...
-                    ii++;
+                    exportRow.ItemArray = dataRow.ItemArray.Clone() as object[];
+                    exportDataTab.Rows.Add(exportRow); // Load data ...
                 }
 
                 try { BlockBuilder.WriteExcelTab(spreadsheetFileWithPath, sheetName, exportDataTab); }
