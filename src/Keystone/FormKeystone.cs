@@ -44,7 +44,7 @@ namespace Keystone
             using (SaveFileDialog dialog = new SaveFileDialog())
             {
                 dialog.Filter = filter;
-                // The jobs ask themselves before changing an existing file.
+                // The actions ask themselves before changing an existing file.
                 dialog.OverwritePrompt = false;
                 if (dialog.ShowDialog(this) == DialogResult.OK)
                     target.Text = dialog.FileName;
