@@ -132,7 +132,7 @@ namespace Keystone
                 string dirName = newFile.Directory.FullName;
                 // The user is asked before overwriting. File.Copy below then overwrites with no
                 // further check.
-                if (( newFile.Exists ) && ( MessageBox.Show(string.Format("New spreadsheet file already exists. Would you like to overwrite it?"),
+                if (( newFile.Exists ) && ( MessageBox.Show("New spreadsheet file already exists. Would you like to overwrite it?",
                                                           "Overwriting Existing File", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
                         == DialogResult.No ))
                 {
