@@ -28,11 +28,11 @@ namespace Keystone
 
                 if (!File.Exists(itab) || !File.Exists(otab)) return -1;
 
-                StreamReader test = new StreamReader(itab);
-                test.Close();
+                StreamReader itabReader = new StreamReader(itab);
+                itabReader.Close();
 
-                StreamReader test1 = new StreamReader(otab);
-                test1.Close();
+                StreamReader otabReader = new StreamReader(otab);
+                otabReader.Close();
 
                 return 0;
             }
