@@ -25,7 +25,7 @@ namespace Keystone
         {
             foreach (String location in tabLocations)
             {
-                SortedDictionary<string, BlockBuilder.gapBlockDescription> tempDictionary = new SortedDictionary<string, BlockBuilder.gapBlockDescription>();
+                SortedDictionary<string, BlockBuilder.gapBlockDescription> descriptionDictionary = new SortedDictionary<string, BlockBuilder.gapBlockDescription>();
                 StringBuilder itabLocation = new StringBuilder(String.Format("{0}\\tmp_itab.txt", location));
                 StringBuilder otabLocation = new StringBuilder(String.Format("{0}\\tmp_otab.txt", location));
                 if (!File.Exists(itabLocation.ToString()) || !File.Exists(otabLocation.ToString()))
@@ -34,7 +34,7 @@ namespace Keystone
                     return false;
                 }
 
-                gapDescriptionDictionaryList.Add(tempDictionary);
+                gapDescriptionDictionaryList.Add(descriptionDictionary);
             }
             return true;
         }
@@ -298,24 +298,24 @@ namespace Keystone
                 if (line[0].ToString() == "END_OF_VARS")
                     break;
                 xrefinVariable.Add(line[0].ToString());
-                BlockBuilder.gapBlockDescription tempDescription = new BlockBuilder.gapBlockDescription();
+                BlockBuilder.gapBlockDescription blockDescription = new BlockBuilder.gapBlockDescription();
                 if (line.ItemArray.Length > 2)
                 {
-                    tempDescription.description = line[2].ToString();
+                    blockDescription.description = line[2].ToString();
                 }
                 if (line.ItemArray.Length > 4)
                 {
-                    tempDescription.units = line[4].ToString();
+                    blockDescription.units = line[4].ToString();
                 }
                 if (line.ItemArray.Length > 5)
                 {
-                    tempDescription.group = line[5].ToString();
+                    blockDescription.group = line[5].ToString();
                 }
                 if (line.ItemArray.Length > 6)
                 {
-                    tempDescription.usage = line[6].ToString();
+                    blockDescription.usage = line[6].ToString();
                 }
-                xrefinDescription.Add(tempDescription);
+                xrefinDescription.Add(blockDescription);
             }
             if (needControlNumber)
             {
@@ -358,24 +358,24 @@ namespace Keystone
                 if (line[0].ToString() == "END_OF_VARS")
                     break;
                 xrefoutVariable.Add(line[0].ToString());
-                BlockBuilder.gapBlockDescription tempDescription = new BlockBuilder.gapBlockDescription();
+                BlockBuilder.gapBlockDescription blockDescription = new BlockBuilder.gapBlockDescription();
                 if (line.ItemArray.Length > 2)
                 {
-                    tempDescription.description = line[2].ToString();
+                    blockDescription.description = line[2].ToString();
                 }
                 if (line.ItemArray.Length > 4)
                 {
-                    tempDescription.units = line[4].ToString();
+                    blockDescription.units = line[4].ToString();
                 }
                 if (line.ItemArray.Length > 5)
                 {
-                    tempDescription.group = line[5].ToString();
+                    blockDescription.group = line[5].ToString();
                 }
                 if (line.ItemArray.Length > 6)
                 {
-                    tempDescription.usage = line[6].ToString();
+                    blockDescription.usage = line[6].ToString();
                 }
-                xrefoutDescription.Add(tempDescription);
+                xrefoutDescription.Add(blockDescription);
             }
             if (needControlNumber)
             {
