@@ -424,7 +424,7 @@ namespace Keystone
                 return -1;
             }
             return 0;
-        } //end method GetTab_Data()
+        } //end method GetTabData()
 
         //This method attempts to open the interface file, and returns the FileName associated with the interface file.
         //It assumes correct names of the tabs and column header cells - look at settings in the "try" and "catch" statements below...
