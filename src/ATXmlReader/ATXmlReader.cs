@@ -270,18 +270,18 @@ namespace ATXmlReader
                         {
                             // The variable name must come before its type among the children; a
                             // type child that appears before the name adds nothing.
-                            string var = "";
+                            string varName = "";
                             foreach (XmlNode childNode in node.ChildNodes)
                             {
                                 if ((childNode.Name == varnameString) && (childNode.InnerText != ""))
                                 {
-                                    var = childNode.InnerText;
+                                    varName = childNode.InnerText;
                                 }
                                 // Each matching type child after a name adds the most recent name
                                 // again, so duplicate entries can appear in localVariables.
-                                if ((childNode.Name == vartypeString) && (childNode.InnerText == localvartypeString) && (var != ""))
+                                if ((childNode.Name == vartypeString) && (childNode.InnerText == localvartypeString) && (varName != ""))
                                 {
-                                    localVariables.Add(var);
+                                    localVariables.Add(varName);
                                 }
                             }
                         }
